@@ -32,6 +32,12 @@ Public Class TXT_FILENAME
     Private g_strDeleteFileName As String = ""
     Private g_intEntryStatus As Integer = 0 '0=no data, 1=readed data, 2=written data
 
+    ''' <summary>UseMode の値：0 ファイルを開く、1 以上 ファイルを保存</summary>
+    Public Enum e_UseMode
+        eOpen = 0
+        eSave = 1
+    End Enum
+
     Public Event Entried(sender As Object, e As System.EventArgs)
     Public Event Deleted(sender As Object, e As System.EventArgs)
 

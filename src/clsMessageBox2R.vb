@@ -1,0 +1,71 @@
+''' <summary>
+''' MessageBox の代わりに、オーナーの上に出すモーダルのメッセージ画面。
+''' 選択せずに閉じた場合は Cancel(YesNo では No)を返す。
+''' </summary>
+Friend Class clsMessageBox2R
+
+    Friend Function DialogShow(ByVal objOwner As Object, ByVal strText As String, ByVal strCaption As String,
+                               ByVal enmButtons As MessageBoxButtons, ByVal enmIcon As MessageBoxIcon,
+                               ByVal enmDefaultButton As MessageBoxDefaultButton) As DialogResult
+        Using frm As New Form
+            Dim tblResult() As DialogResult
+            Select Case enmButtons
+                Case MessageBoxButtons.YesNo : tblResult = {DialogResult.Yes, DialogResult.No}
+                Case MessageBoxButtons.YesNoCancel : tblResult = {DialogResult.Yes, DialogResult.No, DialogResult.Cancel}
+                Case MessageBoxButtons.OKCancel : tblResult = {DialogResult.OK, DialogResult.Cancel}
+                Case Else : tblResult = {DialogResult.OK}
+            End Select
+            Dim tblText As New Dictionary(Of DialogResult, String) From {
+                {DialogResult.Yes, "はい(&Y)"}, {DialogResult.No, "いいえ(&N)"},
+                {DialogResult.Cancel, "キャンセル"}, {DialogResult.OK, "OK"}}
+
+            Dim objIcon As Image
+            Select Case enmIcon
+                Case MessageBoxIcon.Error : objIcon = My.Resources.IconError
+                Case MessageBoxIcon.Exclamation : objIcon = My.Resources.IconExclamation
+                Case MessageBoxIcon.Question : objIcon = My.Resources.IconQuestion
+                Case MessageBoxIcon.Information : objIcon = My.Resources.IconInformation
+                Case Else : objIcon = Nothing
+            End Select
+
+            With frm
+                .Text = strCaption
+                .Icon = My.Resources.SecurityLock
+                .FormBorderStyle = FormBorderStyle.FixedDialog
+                .MinimizeBox = False
+                .MaximizeBox = False
+                .ShowInTaskbar = False
+                .AutoSize = True
+                .AutoSizeMode = AutoSizeMode.GrowAndShrink
+                .Padding = New Padding(12)
+                .StartPosition = If(objOwner Is Nothing, FormStartPosition.CenterScreen, FormStartPosition.CenterParent)
+                Dim pnlMain As New TableLayoutPanel With {.AutoSize = True, .ColumnCount = 2, .RowCount = 2}
+                pnlMain.Controls.Add(New PictureBox With {.Image = objIcon, .SizeMode = PictureBoxSizeMode.AutoSize}, 0, 0)
+                pnlMain.Controls.Add(New Label With {.Text = strText, .AutoSize = True, .MaximumSize = New Size(600, 0),
+                                                     .Margin = New Padding(8, 4, 4, 12)}, 1, 0)
+                Dim pnlButton As New FlowLayoutPanel With {.AutoSize = True, .Anchor = AnchorStyles.Right}
+                For i As Integer = 0 To tblResult.GetUpperBound(0)
+                    Dim btn As New Button With {.Text = tblText(tblResult(i)), .DialogResult = tblResult(i)}
+                    pnlButton.Controls.Add(btn)
+                    If i = CInt(enmDefaultButton) \ &H100 Then .AcceptButton = btn
+                Next
+                pnlMain.Controls.Add(pnlButton, 1, 1)
+                .Controls.Add(pnlMain)
+            End With
+
+            Dim enmResult As DialogResult = frm.ShowDialog(TryCast(objOwner, IWin32Window))
+            If Array.IndexOf(tblResult, enmResult) < 0 Then
+                '選択せずに閉じた場合
+                enmResult = tblResult(tblResult.GetUpperBound(0))
+            End If
+            Return enmResult
+        End Using
+    End Function
+
+    Friend Function DialogShow(ByVal strText As String, ByVal strCaption As String,
+                               ByVal enmButtons As MessageBoxButtons, ByVal enmIcon As MessageBoxIcon,
+                               ByVal enmDefaultButton As MessageBoxDefaultButton) As DialogResult
+        Return DialogShow(Nothing, strText, strCaption, enmButtons, enmIcon, enmDefaultButton)
+    End Function
+
+End Class

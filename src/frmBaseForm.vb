@@ -1,0 +1,97 @@
+''' <summary>
+''' 起動フォーム(表示しない)。設定の読込み、データベースの準備、起動時ログインの後、
+''' 一覧画面とタスクトレイモードを終了モードに従って切り替え、終了時に設定を保存する。
+''' </summary>
+Friend Class frmBaseForm
+    Inherits System.Windows.Forms.Form
+
+    Private Const g_cnsTitle As String = "シンプルなパスワード管理ツール２"
+
+    Public Sub New()
+        Me.Text = g_cnsTitle
+        Me.ShowInTaskbar = False
+        Me.FormBorderStyle = FormBorderStyle.None
+        Me.Opacity = 0.0!
+        Me.Size = New Size(0, 0)
+    End Sub
+
+    Private Sub Form_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+        GP_Run()
+        Me.Close()
+    End Sub
+
+    Private Sub GP_Run()
+        'My.Settings にのみ保存される値
+        With My.Settings
+            g_strDataBasePath = .DatabasePath
+            g_strBackUpPath = .BackupPath
+            g_strCloudSyncFolder = .CloudSyncFolder
+            g_intCloudSyncStyle = .CloudSyncStyle
+            g_blnStartTaskTrayMode = .StartTaskTrayMode
+            g_intLastJenreId = .LastJenreId
+            g_dteLastBackupDate = .LastBackupDate
+            g_intUnBackupUpdateCnt = .UnBackupUpdateCnt
+        End With
+        g_blnStartTaskTrayModeSV = g_blnStartTaskTrayMode
+        g_objFormBase = Me
+        My.Application.TargetForm = Me
+
+        Dim blnVerUp As Boolean = False
+        Dim objSetup As New clsSetupMDB
+        If Not objSetup.Setup(blnVerUp) Then
+            MessageBox2.DialogShow(Me, objSetup.prpFatalErrMSG, g_cnsTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Exit Sub
+        End If
+        My.Settings.CurrentVersion = FP_EditVersion()
+
+        '起動時のログイン(タスクトレイモードではミニリストを開く時に行う)
+        If (g_intLoginMode = 1 OrElse g_intLoginMode = 3) AndAlso Not g_blnStartTaskTrayMode Then
+            Using objLogon As New dlgLogon
+                objLogon.ShowDialog(Me)
+                If Not objLogon.prpLogined Then Exit Sub
+            End Using
+        End If
+
+        '一覧画面(終了モード 2:タスクトレイへ)とタスクトレイ(1:一覧へ)の切替え。9 で終了
+        Dim blnTray As Boolean = g_blnStartTaskTrayMode
+        Dim blnFirstShow As Boolean = True
+        Do
+            If blnTray Then
+                Using frmTray As New frmTaskTray
+                    frmTray.prpFirstShow = blnFirstShow
+                    frmTray.ShowDialog()
+                    If frmTray.prpExitMode <> 1 Then Exit Do
+                End Using
+            Else
+                Using frmList As New frmListForm
+                    frmList.prpShowInTaskbar = True
+                    frmList.ShowDialog()
+                    If frmList.prpExitMode <> 2 Then Exit Do
+                End Using
+                blnFirstShow = False
+            End If
+            blnTray = Not blnTray
+        Loop
+
+        '更新があった場合はバックアップ未実施の回数を数え、クラウド同期フォルダへ出力する
+        If g_blnUpdateMDB Then
+            g_intUnBackupUpdateCnt += 1
+            If (g_intCloudSyncStyle = 1 OrElse g_intCloudSyncStyle = 3) AndAlso g_strCloudSyncFolder.Length <> 0 Then
+                If Not objSetup.OutputFromCloud() Then
+                    MessageBox2.DialogShow(Me, objSetup.prpFatalErrMSG, g_cnsTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                End If
+            End If
+        End If
+
+        With My.Settings
+            .BackupPath = g_strBackUpPath
+            .CloudSyncFolder = g_strCloudSyncFolder
+            .CloudSyncStyle = g_intCloudSyncStyle
+            .StartTaskTrayMode = g_blnStartTaskTrayMode
+            .LastJenreId = g_intLastJenreId
+            .LastBackupDate = g_dteLastBackupDate
+            .UnBackupUpdateCnt = g_intUnBackupUpdateCnt
+        End With
+    End Sub
+
+End Class
