@@ -350,7 +350,8 @@ Partial Friend Module modWinSimplePasswordManager
             GP_AppendSQL(FP_SqlUpdateCommon("[DUP_PASS_INFO]") & ",[DUP_KENSU]=" & intCount.ToString &
                          " WHERE [PASSWORD_ENC]=" & FP_EditSQLString(strPasswordEnc) & ";", tblSQL)
         Else
-            GP_AppendSQL(g_strSQL_BaseIDP & "," & FP_EditSQLString(strPasswordEnc) & "," & intCount.ToString & ");", tblSQL)
+            Dim strTimeStamp As String = FP_EditSQLDateTime(Now)
+            GP_AppendSQL(g_strSQL_BaseIDP & "," & strTimeStamp & "," & strTimeStamp & "," & FP_EditSQLString(strPasswordEnc) & "," & intCount.ToString & ");", tblSQL)
         End If
     End Sub
 
