@@ -39,18 +39,20 @@ Friend Class clsMessageBox2R
                 .AutoSizeMode = AutoSizeMode.GrowAndShrink
                 .Padding = New Padding(12)
                 .StartPosition = If(objOwner Is Nothing, FormStartPosition.CenterScreen, FormStartPosition.CenterParent)
-                Dim pnlMain As New TableLayoutPanel With {.AutoSize = True, .ColumnCount = 2, .RowCount = 2}
-                pnlMain.Controls.Add(New PictureBox With {.Image = objIcon, .SizeMode = PictureBoxSizeMode.AutoSize}, 0, 0)
-                pnlMain.Controls.Add(New Label With {.Text = strText, .AutoSize = True, .MaximumSize = New Size(600, 0),
-                                                     .Margin = New Padding(8, 4, 4, 12)}, 1, 0)
-                Dim pnlButton As New FlowLayoutPanel With {.AutoSize = True, .Anchor = AnchorStyles.Right}
+                ' リソースの画像はそのままでは Mono で描画されないので複製して使う
+                Dim picIcon As New PictureBox With {.Image = If(objIcon Is Nothing, Nothing, New Bitmap(objIcon)), .Location = New Point(12, 12),
+                                                    .Size = If(objIcon Is Nothing, Size.Empty, objIcon.Size)}
+                Dim lblText As New Label With {.Text = strText, .AutoSize = True, .MaximumSize = New Size(600, 0),
+                                               .Location = New Point(picIcon.Right + 12, 12)}
+                Dim pnlButton As New FlowLayoutPanel With {.AutoSize = True}
                 For i As Integer = 0 To tblResult.GetUpperBound(0)
                     Dim btn As New Button With {.Text = tblText(tblResult(i)), .DialogResult = tblResult(i)}
                     pnlButton.Controls.Add(btn)
                     If i = CInt(enmDefaultButton) \ &H100 Then .AcceptButton = btn
                 Next
-                pnlMain.Controls.Add(pnlButton, 1, 1)
-                .Controls.Add(pnlMain)
+                .Controls.AddRange(New Control() {picIcon, lblText, pnlButton})
+                pnlButton.Location = New Point(Math.Max(lblText.Right - pnlButton.Width, 12),
+                                               Math.Max(lblText.Bottom, picIcon.Bottom) + 12)
             End With
 
             Dim enmResult As DialogResult = frm.ShowDialog(TryCast(objOwner, IWin32Window))
