@@ -350,6 +350,8 @@ Partial Friend Module modWinSimplePasswordManager
             blnResetJenre = dlg.prpUpdateJenre
             blnResetList = dlg.prpChangeSightNaiyou
         End Using
+        '共有の登録画面は次回表示時にコンボボックスを作り直す
+        If g_objEntryForm IsNot Nothing Then g_objEntryForm.prpResetComboList = True
         'PARAM2 に持たない設定値は My.Settings に保存する
         With My.Settings
             .BackupPath = g_strBackUpPath
