@@ -1,36 +1,7 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' アカウントの登録・読込み・変更SQL、使い回しパスワード、パスワード生成と変更日の計算。
 ''' </summary>
 Public Class AccountTest
-
-    Private Function FP_NewItem(ByVal intEntryNo As Integer, ByVal strPassword As String) As g_typAccount2
-        Dim objItem As g_typAccount2 = Nothing
-        GP_InitAccountValue(objItem)
-        With objItem
-            .EntryNo = intEntryNo
-            .JenreNo = 4
-            .OrderNo = intEntryNo
-            .Title = "Site" & intEntryNo.ToString
-            .AccId(0).AccSyu = 0
-            .AccId(0).AccId = "bob"
-            .Password(0) = strPassword
-            .ChangeYmd(0) = Today
-            .Memo = "line1" & vbCrLf & "line2"
-        End With
-        Return objItem
-    End Function
-
-    ''' <summary>登録画面(dlgEntryPassword)が新規登録で作る ACCOUNT2/HISTORY2 の SQL。</summary>
-    Private Function FP_EntryInsertSQL(ByVal objItem As g_typAccount2) As String()
-        Dim tblSQL(-1) As String
-        Using dlg As New dlgEntryPassword
-            Dim tblArg() As Object = {objItem, tblSQL}
-            GetType(dlgEntryPassword).GetMethod("GP_EditInsertSQLA", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dlg, tblArg)
-            Return CType(tblArg(1), String())
-        End Using
-    End Function
 
     <Fact>
     Public Sub EntrySaved_ComesBackWithItsPasswordDecoded()

@@ -9,4 +9,4 @@ runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 home=$(mktemp -d)
 trap 'rm -rf "$home"' EXIT
 cd "$root/tests/bin/Debug/net48"
-HOME="$home" MONO_IOMAP=all xvfb-run -a mono "$runner" WinSimplePasswordManager.Tests.dll -noshadow -parallel none "$@"
+HOME="$home" MONO_IOMAP=all timeout 1200 xvfb-run -a mono "$runner" WinSimplePasswordManager.Tests.dll -noshadow -parallel none "$@"
