@@ -35,9 +35,6 @@ Friend Class clsMessageBox2R
                 .MinimizeBox = False
                 .MaximizeBox = False
                 .ShowInTaskbar = False
-                .AutoSize = True
-                .AutoSizeMode = AutoSizeMode.GrowAndShrink
-                .Padding = New Padding(12)
                 .StartPosition = If(objOwner Is Nothing, FormStartPosition.CenterScreen, FormStartPosition.CenterParent)
                 ' リソースの画像はそのままでは Mono で描画されないので複製して使う
                 Dim picIcon As New PictureBox With {.Image = If(objIcon Is Nothing, Nothing, New Bitmap(objIcon)), .Location = New Point(12, 12),
@@ -53,6 +50,7 @@ Friend Class clsMessageBox2R
                 .Controls.AddRange(New Control() {picIcon, lblText, pnlButton})
                 pnlButton.Location = New Point(Math.Max(lblText.Right - pnlButton.Width, 12),
                                                Math.Max(lblText.Bottom, picIcon.Bottom) + 12)
+                .ClientSize = New Size(Math.Max(lblText.Right, pnlButton.Right) + 12, pnlButton.Bottom + 12)
             End With
 
             Dim enmResult As DialogResult = frm.ShowDialog(TryCast(objOwner, IWin32Window))

@@ -10,14 +10,18 @@ Friend Class frmBaseForm
     Public Sub New()
         Me.Text = g_cnsTitle
         Me.ShowInTaskbar = False
-        Me.FormBorderStyle = FormBorderStyle.None
-        Me.Opacity = 0.0!
-        Me.Size = New Size(0, 0)
     End Sub
 
-    Private Sub Form_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
-        GP_Run()
-        Me.Close()
+    ''' <summary>表示はしない。ハンドルだけ作り、メッセージループ上で処理を始める。</summary>
+    Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+        If Not Me.IsHandleCreated Then
+            Me.CreateHandle()
+            Me.BeginInvoke(New MethodInvoker(Sub()
+                                                 GP_Run()
+                                                 Me.Close()
+                                             End Sub))
+        End If
+        MyBase.SetVisibleCore(False)
     End Sub
 
     Private Sub GP_Run()
