@@ -35,7 +35,11 @@ Friend Class clsMessageBox2R
                 .MinimizeBox = False
                 .MaximizeBox = False
                 .ShowInTaskbar = False
-                .StartPosition = If(objOwner Is Nothing, FormStartPosition.CenterScreen, FormStartPosition.CenterParent)
+                .TopMost = True
+                '見えないオーナー(タスクトレイ用の大きさ0のフォーム等)の場合は画面の中央
+                Dim frmOwner As Form = TryCast(objOwner, Form)
+                .StartPosition = If(frmOwner IsNot Nothing AndAlso frmOwner.Visible AndAlso frmOwner.Width > 0,
+                                    FormStartPosition.CenterParent, FormStartPosition.CenterScreen)
                 ' リソースの画像はそのままでは Mono で描画されないので複製して使う
                 Dim picIcon As New PictureBox With {.Image = If(objIcon Is Nothing, Nothing, New Bitmap(objIcon)), .Location = New Point(12, 12),
                                                     .Size = If(objIcon Is Nothing, Size.Empty, objIcon.Size)}
@@ -48,6 +52,7 @@ Friend Class clsMessageBox2R
                     If i = CInt(enmDefaultButton) \ &H100 Then .AcceptButton = btn
                 Next
                 .Controls.AddRange(New Control() {picIcon, lblText, pnlButton})
+                pnlButton.Size = pnlButton.PreferredSize
                 pnlButton.Location = New Point(Math.Max(lblText.Right - pnlButton.Width, 12),
                                                Math.Max(lblText.Bottom, picIcon.Bottom) + 12)
                 .ClientSize = New Size(Math.Max(lblText.Right, pnlButton.Right) + 12, pnlButton.Bottom + 12)
