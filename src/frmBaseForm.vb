@@ -33,7 +33,8 @@ Friend Class frmBaseForm
             g_intCloudSyncStyle = .CloudSyncStyle
             g_blnStartTaskTrayMode = .StartTaskTrayMode
             g_intLastJenreId = .LastJenreId
-            g_dteLastBackupDate = .LastBackupDate
+            '未実施(1900/01/01)は Mono では空で保存され、Date.MinValue で読み込まれる
+            g_dteLastBackupDate = If(.LastBackupDate = Date.MinValue, #1/1/1900#, .LastBackupDate)
             g_intUnBackupUpdateCnt = .UnBackupUpdateCnt
         End With
         g_blnStartTaskTrayModeSV = g_blnStartTaskTrayMode
