@@ -13,7 +13,6 @@ Friend Module modExcelDaoTools
         dbByte = 2
         dbInteger = 3
         dbLong = 4
-        dbCurrency = 5
         dbSingle = 6
         dbDouble = 7
         dbDate = 8

@@ -54,7 +54,7 @@ Partial Friend Module modWinSimplePasswordManager
     '------------------------------------------------------------------------------
     Friend Function FP_GetAccountValue(ByVal intTourokuNo As Integer, ByRef strErrMsg As String, ByRef objItem As g_typAccount2) As Boolean
         Dim dtbAccount As DataTable = Nothing
-        If Not FP_GetDataTableP("SELECT * FROM [ACCOUNT2] WHERE [ENTRY_NO]=?;", dtbAccount, strErrMsg, intTourokuNo) Then Return False
+        If Not FP_ExecuteSQLP("SELECT * FROM [ACCOUNT2] WHERE [ENTRY_NO]=?;", dtbAccount, strErrMsg, intTourokuNo) Then Return False
         If dtbAccount.Rows.Count = 0 Then
             strErrMsg = "アカウント情報が見つかりません。(№" & intTourokuNo.ToString & ")"
             Return False
@@ -338,7 +338,7 @@ Partial Friend Module modWinSimplePasswordManager
     Private Function FP_GetDupCount(ByVal strPasswordEnc As String, ByRef intCount As Integer,
                                     ByRef blnExists As Boolean, ByRef strMsg As String) As Boolean
         Dim dtbDup As DataTable = Nothing
-        If Not FP_GetDataTableP("SELECT [DUP_KENSU] FROM [DUP_PASS_INFO] WHERE [PASSWORD_ENC]=?;", dtbDup, strMsg, strPasswordEnc) Then Return False
+        If Not FP_ExecuteSQLP("SELECT [DUP_KENSU] FROM [DUP_PASS_INFO] WHERE [PASSWORD_ENC]=?;", dtbDup, strMsg, strPasswordEnc) Then Return False
         blnExists = dtbDup.Rows.Count <> 0
         intCount = If(blnExists, CInt(dtbDup.Rows(0).Item(0)), 0)
         Return True

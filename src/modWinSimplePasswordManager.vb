@@ -66,8 +66,6 @@ Partial Friend Module modWinSimplePasswordManager
     End Enum
 
     Friend Enum enmDbTourokuKbn
-        Inserted = 1
-        Updated = 2
         Deleted = 9
     End Enum
 
@@ -212,9 +210,9 @@ Partial Friend Module modWinSimplePasswordManager
     Private Const g_cnsMDBName As String = "WinSimplePasswordManager2.mdb"
 
     '------------------------------------------------------------------------------
-    '●パラメータ付き参照(新規のSQLは値を ? で渡す)
+    '●パラメータ付きSQLの実行(新規のSQLは値を ? で渡す)。SELECT は結果を dtbResult に返す
     '------------------------------------------------------------------------------
-    Private Function FP_GetDataTableP(ByVal strSQL As String, ByRef dtbResult As DataTable, ByRef strMsg As String,
+    Private Function FP_ExecuteSQLP(ByVal strSQL As String, ByRef dtbResult As DataTable, ByRef strMsg As String,
                                       ByVal ParamArray tblValue() As Object) As Boolean
         Dim dbCon As OleDb.OleDbConnection = Nothing
         Dim dbCommand As OleDb.OleDbCommand = Nothing
@@ -226,10 +224,15 @@ Partial Friend Module modWinSimplePasswordManager
             For Each objValue As Object In tblValue
                 dbCommand.Parameters.AddWithValue("?", objValue)
             Next
-            dtbResult = FP_GetDataTableMDB(dbCommand, strSQL)
+            If strSQL.StartsWith(g_cnsSELECT) Then
+                dtbResult = FP_GetDataTableMDB(dbCommand, strSQL)
+            Else
+                dbCommand.CommandText = strSQL
+                dbCommand.ExecuteNonQuery()
+            End If
             Return True
         Catch ex As Exception
-            strMsg = "データベースの参照に失敗しました。" & vbCrLf & ex.Message & vbCrLf & strSQL
+            strMsg = "データベースの処理に失敗しました。" & vbCrLf & ex.Message & vbCrLf & strSQL
             Return False
         Finally
             dbCon.Close()
@@ -325,7 +328,7 @@ Partial Friend Module modWinSimplePasswordManager
 
         '表示順の最大値(シークレットの番号帯は除く)
         strSQL = "SELECT MAX([ORDER_NO]) FROM [ACCOUNT2] WHERE [TOUROKU_KBN]<>9 AND ([ORDER_NO]<? OR [ORDER_NO]>?);"
-        If Not FP_GetDataTableP(strSQL, dtbCnt, strMsg, g_intSecretSeqMin, g_intSecretSeqMax) Then Return False
+        If Not FP_ExecuteSQLP(strSQL, dtbCnt, strMsg, g_intSecretSeqMin, g_intSecretSeqMax) Then Return False
         If DBNull.Value.Equals(dtbCnt.Rows(0).Item(0)) Then
             g_intMaxDispNo = 0
         Else
@@ -407,26 +410,10 @@ Partial Friend Module modWinSimplePasswordManager
             blnClosePwCopy = dlg.prpClosePwCopy
         End Using
 
-        Dim dbCon As OleDb.OleDbConnection = Nothing
-        Dim dbCommand As OleDb.OleDbCommand = Nothing
-        If Not g_objClsOleDbIo.GetCommandOLE(dbCon, dbCommand) Then
-            strMsg = g_objClsOleDbIo.prpFatalErrMSG
-            Return False
-        End If
-        Try
-            dbCommand.CommandText = FP_SqlUpdateCommon("[PARAM2]", 2) &
-                ",[VERSION]=?,[FIRST_JENRE]=?,[FIRST_SECRET]=?,[NO_MASK_MEMO]=?,[CLOSE_PWCOPY]=? WHERE [PARAM_NO]=0;"
-            dbCommand.Parameters.AddWithValue("?", FP_EditVersion())
-            For Each blnValue As Boolean In {blnFirstJenre, blnFirstSecret, blnNoMaskMemo, blnClosePwCopy}
-                dbCommand.Parameters.AddWithValue("?", If(blnValue, 1, 0))
-            Next
-            dbCommand.ExecuteNonQuery()
-        Catch ex As Exception
-            strMsg = "データベースの更新に失敗しました。" & vbCrLf & ex.Message
-            Return False
-        Finally
-            dbCon.Close()
-        End Try
+        Dim strSQL As String = FP_SqlUpdateCommon("[PARAM2]", 2) &
+            ",[VERSION]=?,[FIRST_JENRE]=?,[FIRST_SECRET]=?,[NO_MASK_MEMO]=?,[CLOSE_PWCOPY]=? WHERE [PARAM_NO]=0;"
+        If Not FP_ExecuteSQLP(strSQL, Nothing, strMsg, FP_EditVersion(), If(blnFirstJenre, 1, 0), If(blnFirstSecret, 1, 0),
+                              If(blnNoMaskMemo, 1, 0), If(blnClosePwCopy, 1, 0)) Then Return False
 
         My.Settings.CurrentVersion = FP_EditVersion()
         blnVerUp = True
