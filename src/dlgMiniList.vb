@@ -344,7 +344,7 @@ Friend Class dlgMiniList
                     ' Indexes follow the SELECT order: 3 next change date, 4 local account flag, 5
                     ' duplicate count. A duplicated password outside local accounts takes the
                     ' colour before the expiry check.
-                    If dbTbl.Rows(intCnt).Item(5) <> 0 AndAlso _
+                    If dbTbl.Rows(intCnt).Item(5) >= 3 AndAlso _
                                             dbTbl.Rows(intCnt).Item(4) <> 1 Then
                         ' ローカルアカウント以外の重複パスワードは期限切れの前に優先
                         .DefaultCellStyle.BackColor = g_colorDupPass
