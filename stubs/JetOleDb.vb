@@ -66,7 +66,6 @@ Namespace Global.System.Data.OleDb
     End Module
 
     Public Class OleDbConnection
-        Implements IDisposable
 
         Private g_strConnectionString As String = ""
         Private g_strFile As String = ""
@@ -113,10 +112,6 @@ Namespace Global.System.Data.OleDb
             End If
         End Sub
 
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
-        End Sub
-
         Public Function BeginTransaction() As OleDbTransaction
             Return New OleDbTransaction(g_objCon.BeginTransaction())
         End Function
@@ -152,7 +147,6 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbCommand
-        Implements IDisposable
 
         Public Property CommandText As String = ""
         Public Property Connection As OleDbConnection
@@ -178,9 +172,6 @@ Namespace Global.System.Data.OleDb
                 Throw New OleDbException(ex.Message, ex)
             End Try
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
     End Class
 
     Public Class OleDbDataAdapter
