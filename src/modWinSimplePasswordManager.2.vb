@@ -386,10 +386,7 @@ Partial Friend Module modWinSimplePasswordManager
     ''' <summary>ACCOUNT2 から DUP_PASS_INFO を作り直す(一括取込み後)。</summary>
     Friend Function FP_SetDupPassInfo(ByRef strMsg As String) As Boolean
         Dim dtbPass As DataTable = Nothing
-        If Not g_objClsOleDbIo.GetDataTableOLE("SELECT [PASSWORD],COUNT(*) FROM [ACCOUNT2] WHERE [TOUROKU_KBN]<>9 GROUP BY [PASSWORD];", dtbPass) Then
-            strMsg = g_objClsOleDbIo.prpFatalErrMSG
-            Return False
-        End If
+        If Not FP_ExecuteSQLP("SELECT [PASSWORD],COUNT(*) FROM [ACCOUNT2] WHERE [TOUROKU_KBN]<>9 GROUP BY [PASSWORD];", dtbPass, strMsg) Then Return False
         Dim tblSQL() As String = New String() {FP_SqlDeleteCommon("[DUP_PASS_INFO]", "", True)}
         For Each row As DataRow In dtbPass.Rows
             GP_AppendDupPassSQL(FP_GetTextFromField(row.Item(0)), CInt(row.Item(1)), False, tblSQL)
@@ -409,10 +406,7 @@ Partial Friend Module modWinSimplePasswordManager
         strSQL &= " ON (A.[PASSWORD]=D.[PASSWORD_ENC]) WHERE D.[TOUROKU_KBN]<>9 AND D.[DUP_KENSU]>=3 AND A.[TOUROKU_KBN]<>9"
         If Not blnIncLocal Then strSQL &= " AND A.[LOCAL_ACCOUNT]<>1"
         strSQL &= " GROUP BY D.[PASSWORD_ENC] ORDER BY COUNT(*) DESC,D.[PASSWORD_ENC];"
-        If Not g_objClsOleDbIo.GetDataTableOLE(strSQL, dtbDup) Then
-            strMsg = g_objClsOleDbIo.prpFatalErrMSG
-            Return False
-        End If
+        If Not FP_ExecuteSQLP(strSQL, dtbDup, strMsg) Then Return False
         Dim tbl(-1) As g_typDupPassInfo
         For Each row As DataRow In dtbDup.Rows
             If CInt(row.Item(1)) < 3 Then Continue For

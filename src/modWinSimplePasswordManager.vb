@@ -210,7 +210,7 @@ Partial Friend Module modWinSimplePasswordManager
     Private Const g_cnsMDBName As String = "WinSimplePasswordManager2.mdb"
 
     '------------------------------------------------------------------------------
-    '●パラメータ付きSQLの実行(新規のSQLは値を ? で渡す)。SELECT は結果を dtbResult に返す
+    '●SQLの実行(新規のSQLは値を ? で渡す)。SELECT は結果を dtbResult に返し、失敗時は strMsg に理由を返す
     '------------------------------------------------------------------------------
     Private Function FP_ExecuteSQLP(ByVal strSQL As String, ByRef dtbResult As DataTable, ByRef strMsg As String,
                                       ByVal ParamArray tblValue() As Object) As Boolean
@@ -244,10 +244,7 @@ Partial Friend Module modWinSimplePasswordManager
     '------------------------------------------------------------------------------
     Friend Function FP_GetOption(ByRef strMsg As String) As Boolean
         Dim dtbParam As DataTable = Nothing
-        If Not g_objClsOleDbIo.GetDataTableOLE("SELECT * FROM [PARAM2] WHERE [PARAM_NO]=0;", dtbParam) Then
-            strMsg = g_objClsOleDbIo.prpFatalErrMSG
-            Return False
-        End If
+        If Not FP_ExecuteSQLP("SELECT * FROM [PARAM2] WHERE [PARAM_NO]=0;", dtbParam, strMsg) Then Return False
         If dtbParam.Rows.Count = 0 Then
             strMsg = "システムパラメータが見つかりません。"
             Return False
@@ -291,10 +288,7 @@ Partial Friend Module modWinSimplePasswordManager
 
     Private Function FP_GetMaster(ByVal strSQL As String, ByRef tblMaster() As g_typJenre, ByRef strMsg As String) As Boolean
         Dim dtbMaster As DataTable = Nothing
-        If Not g_objClsOleDbIo.GetDataTableOLE(strSQL, dtbMaster) Then
-            strMsg = g_objClsOleDbIo.prpFatalErrMSG
-            Return False
-        End If
+        If Not FP_ExecuteSQLP(strSQL, dtbMaster, strMsg) Then Return False
         Dim tbl(dtbMaster.Rows.Count - 1) As g_typJenre
         For i As Integer = 0 To dtbMaster.Rows.Count - 1
             With dtbMaster.Rows(i)
@@ -315,10 +309,7 @@ Partial Friend Module modWinSimplePasswordManager
         Dim dtbCnt As DataTable = Nothing
         Dim strSQL As String = "SELECT I.[JENRE_NO],COUNT(*) FROM [IDX_JENRE2] AS I INNER JOIN [ACCOUNT2] AS A"
         strSQL &= " ON (A.[ENTRY_NO]=I.[ENTRY_NO]) WHERE I.[TOUROKU_KBN]<>9 AND A.[TOUROKU_KBN]<>9 GROUP BY I.[JENRE_NO];"
-        If Not g_objClsOleDbIo.GetDataTableOLE(strSQL, dtbCnt) Then
-            strMsg = g_objClsOleDbIo.prpFatalErrMSG
-            Return False
-        End If
+        If Not FP_ExecuteSQLP(strSQL, dtbCnt, strMsg) Then Return False
         For i As Integer = 0 To g_tblJenre.GetUpperBound(0)
             g_tblJenre(i).CntUse2 = 0
             For Each row As DataRow In dtbCnt.Rows
