@@ -563,6 +563,7 @@ Partial Friend Class dlgOption
             ' g_tblSightNaiyouC and g_tblTxtSightNaiyou must each have at least six elements.
             ' These six values become PARAM2 items 21 to 26.
             g_tblSightNaiyouC(introw) = g_tblTxtSightNaiyou(introw).Text.ToString.Trim
+            If g_tblSightNaiyouC(introw) <> g_tblSightNaiyou(introw) Then g_blnChangeSightNaiyou = True
         Next
 
     End Sub

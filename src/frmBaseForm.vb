@@ -78,9 +78,8 @@ Friend Class frmBaseForm
             blnTray = Not blnTray
         Loop
 
-        '更新があった場合はバックアップ未実施の回数を数え、クラウド同期フォルダへ出力する
+        '更新があった場合はクラウド同期フォルダへ出力する
         If g_blnUpdateMDB Then
-            g_intUnBackupUpdateCnt += 1
             If (g_intCloudSyncStyle = 1 OrElse g_intCloudSyncStyle = 3) AndAlso g_strCloudSyncFolder.Length <> 0 Then
                 If Not objSetup.OutputFromCloud() Then
                     MessageBox2.DialogShow(Me, objSetup.prpFatalErrMSG, g_cnsTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)

@@ -131,6 +131,9 @@ Friend Module modDataGrigViewTools
         Dim enmOrder As SortOrder = If(col.HeaderCell.SortGlyphDirection = SortOrder.Ascending, SortOrder.Descending, SortOrder.Ascending)
         dgv.Sort(dgv.Columns(CInt(col.Tag)), If(enmOrder = SortOrder.Ascending,
                  System.ComponentModel.ListSortDirection.Ascending, System.ComponentModel.ListSortDirection.Descending))
+        For Each colOther As DataGridViewColumn In dgv.Columns
+            colOther.HeaderCell.SortGlyphDirection = SortOrder.None
+        Next
         col.HeaderCell.SortGlyphDirection = enmOrder
     End Sub
 

@@ -152,6 +152,8 @@ Partial Friend Module modWinSimplePasswordManager
         Dim strSet As String = ""
         Dim blnHistory As Boolean = False
         For idx As Integer = 4 To g_tblFld_ACCOUNT2.GetUpperBound(0)
+            '次回変更日が未設定(間隔の変更なし)なら登録済みの値のまま
+            If idx = 22 AndAlso objNew.NextChange = Date.MinValue AndAlso objNew.PwInterval = objOld.PwInterval Then Continue For
             Dim strOldValue As String = FP_EditSQLValue(tblOld(idx), g_tblFldTyp_ACCOUNT2(idx))
             Dim strNewValue As String = FP_EditSQLValue(tblNew(idx), g_tblFldTyp_ACCOUNT2(idx))
             If strOldValue <> strNewValue Then
@@ -398,13 +400,13 @@ Partial Friend Module modWinSimplePasswordManager
         Return True
     End Function
 
-    ''' <summary>使い回し(3件以上)のパスワード一覧。blnDecode：平文にする　blnIncLocal：ローカルアカウントも数える</summary>
+    ''' <summary>使い回し(3件以上)のパスワード一覧。blnDecode：平文にする　blnExclLocal：ローカルアカウントを数えない</summary>
     Friend Function FP_GetDupPassInfo(ByRef tblDupPass() As g_typDupPassInfo, ByRef strMsg As String,
-                                      ByVal blnDecode As Boolean, ByVal blnIncLocal As Boolean) As Boolean
+                                      ByVal blnDecode As Boolean, ByVal blnExclLocal As Boolean) As Boolean
         Dim dtbDup As DataTable = Nothing
         Dim strSQL As String = "SELECT D.[PASSWORD_ENC],COUNT(*) FROM [DUP_PASS_INFO] AS D INNER JOIN [ACCOUNT2] AS A"
         strSQL &= " ON (A.[PASSWORD]=D.[PASSWORD_ENC]) WHERE D.[TOUROKU_KBN]<>9 AND D.[DUP_KENSU]>=3 AND A.[TOUROKU_KBN]<>9"
-        If Not blnIncLocal Then strSQL &= " AND A.[LOCAL_ACCOUNT]<>1"
+        If blnExclLocal Then strSQL &= " AND A.[LOCAL_ACCOUNT]<>1"
         strSQL &= " GROUP BY D.[PASSWORD_ENC] ORDER BY COUNT(*) DESC,D.[PASSWORD_ENC];"
         If Not FP_ExecuteSQLP(strSQL, dtbDup, strMsg) Then Return False
         Dim tbl(-1) As g_typDupPassInfo

@@ -133,7 +133,17 @@ Partial Friend Module modWinSimplePasswordManager
     Friend g_strMDBFolder As String = ""
     Friend g_strMDBFileName As String = ""
     Friend g_strMDBVersion As String = ""
-    Friend g_blnUpdateMDB As Boolean = False
+    Private m_blnUpdateMDB As Boolean = False
+    ''' <summary>データベースを更新した。True にするたびにバックアップ未実施の更新回数を数える。</summary>
+    Friend Property g_blnUpdateMDB As Boolean
+        Get
+            Return m_blnUpdateMDB
+        End Get
+        Set(value As Boolean)
+            If value Then g_intUnBackupUpdateCnt += 1
+            m_blnUpdateMDB = value
+        End Set
+    End Property
 
     '◆My.Settings にのみ保存される値(frmBaseForm で読込み・保存)
     Friend g_strBackUpPath As String = ""
@@ -344,6 +354,7 @@ Partial Friend Module modWinSimplePasswordManager
             blnResetJenre = dlg.prpUpdateJenre
             blnResetList = dlg.prpChangeSightNaiyou
         End Using
+        g_blnUpdateMDB = True
         '共有の登録画面は次回表示時にコンボボックスを作り直す
         If g_objEntryForm IsNot Nothing Then g_objEntryForm.prpResetComboList = True
         'PARAM2 に持たない設定値は My.Settings に保存する
@@ -379,15 +390,6 @@ Partial Friend Module modWinSimplePasswordManager
     '●古いMDBのバージョンアップ
     '------------------------------------------------------------------------------
     Friend Function FP_CheckAfterVerUp(ByVal strMDBVer As String, ByRef blnVerUp As Boolean, ByRef strMsg As String) As Boolean
-        'Ver1のファイルしか無い場合は、新しいMDBを作成する(Ver1のデータ移行は行わない)
-        If Not IO.File.Exists(g_strMDBFileName) Then
-            Dim objMakeMdb As New clsMakeNewMdb
-            If Not objMakeMdb.MakeMdb(g_strMDBFolder) Then
-                strMsg = objMakeMdb.prpFatalErrMSG
-                Return False
-            End If
-        End If
-
         Dim blnFirstJenre As Boolean, blnFirstSecret As Boolean, blnNoMaskMemo As Boolean, blnClosePwCopy As Boolean
         Using dlg As New dlgConvertMdb
             dlg.ShowDialog(g_objFormBase)
@@ -400,6 +402,15 @@ Partial Friend Module modWinSimplePasswordManager
             blnNoMaskMemo = dlg.prpNoMaskMemo
             blnClosePwCopy = dlg.prpClosePwCopy
         End Using
+
+        'Ver1のファイルしか無い場合は、新しいMDBを作成する(Ver1のデータ移行は行わない)
+        If Not IO.File.Exists(g_strMDBFileName) Then
+            Dim objMakeMdb As New clsMakeNewMdb
+            If Not objMakeMdb.MakeMdb(g_strMDBFolder) Then
+                strMsg = objMakeMdb.prpFatalErrMSG
+                Return False
+            End If
+        End If
 
         Dim strSQL As String = FP_SqlUpdateCommon("[PARAM2]", 2) &
             ",[VERSION]=?,[FIRST_JENRE]=?,[FIRST_SECRET]=?,[NO_MASK_MEMO]=?,[CLOSE_PWCOPY]=? WHERE [PARAM_NO]=0;"
