@@ -58,6 +58,9 @@ Friend Class clsMessageBox2R
                 .ClientSize = New Size(Math.Max(lblText.Right, pnlButton.Right) + 12, pnlButton.Bottom + 12)
             End With
 
+            ' Mono：表示前の例外で終わったモーダル画面は、破棄の時に終了メッセージを残す。
+            ' 先に処理しておかないと、このモーダルループがすぐに終わってしまう。
+            Application.DoEvents()
             Dim enmResult As DialogResult = frm.ShowDialog(TryCast(objOwner, IWin32Window))
             If Array.IndexOf(tblResult, enmResult) < 0 Then
                 '選択せずに閉じた場合

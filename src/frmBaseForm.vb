@@ -17,7 +17,12 @@ Friend Class frmBaseForm
         If Not Me.IsHandleCreated Then
             Me.CreateHandle()
             Me.BeginInvoke(New MethodInvoker(Sub()
-                                                 GP_Run()
+                                                 Try
+                                                     GP_Run()
+                                                 Catch ex As Exception
+                                                     'Mono の BeginInvoke は例外を捨てるので、エラー報告(UnhandledException)へ渡す
+                                                     Application.OnThreadException(ex)
+                                                 End Try
                                                  Me.Close()
                                              End Sub))
         End If
@@ -25,6 +30,8 @@ Friend Class frmBaseForm
     End Sub
 
     Private Sub GP_Run()
+        'エラー報告の画面のオーナー。設定の読込みで起きるエラーより前に設定する
+        My.Application.TargetForm = Me
         'My.Settings にのみ保存される値
         With My.Settings
             g_strDataBasePath = .DatabasePath
@@ -39,7 +46,6 @@ Friend Class frmBaseForm
         End With
         g_blnStartTaskTrayModeSV = g_blnStartTaskTrayMode
         g_objFormBase = Me
-        My.Application.TargetForm = Me
 
         Dim blnVerUp As Boolean = False
         Dim objSetup As New clsSetupMDB
