@@ -52,6 +52,10 @@ Friend Class clsMessageBox2R
                     If i = CInt(enmDefaultButton) \ &H100 Then .AcceptButton = btn
                 Next
                 .Controls.AddRange(New Control() {picIcon, lblText, pnlButton})
+                '区切りの無い長い文字列(パス等)の折返しは Mono の自動サイズでは高さが足りないので測り直す
+                Dim szText As Size = TextRenderer.MeasureText(strText, lblText.Font, lblText.MaximumSize, TextFormatFlags.WordBreak)
+                lblText.AutoSize = False
+                lblText.Size = New Size(Math.Max(lblText.Width, szText.Width), Math.Max(lblText.Height, szText.Height))
                 pnlButton.Size = pnlButton.PreferredSize
                 pnlButton.Location = New Point(Math.Max(lblText.Right - pnlButton.Width, 12),
                                                Math.Max(lblText.Bottom, picIcon.Bottom) + 12)
