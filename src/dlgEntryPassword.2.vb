@@ -507,9 +507,6 @@ Partial Class dlgEntryPassword
             Exit Sub
         End If
 
-        '// アクセスデータベース更新処理完了
-        g_blnUpdateMDB = True
-
         '// 未保存警告ダイアログを出さないように設定
         g_clsNotUpdate.NotUpdate = False
 

@@ -123,4 +123,16 @@ Public Class DatabaseTest
         Assert.Equal(FP_EditVersion(), g_strMDBVersion)
     End Sub
 
+    <Fact>
+    Public Sub Setup_Ver1UpgradeCancelledLeavesNoNewDatabase()
+        FP_SetupNewDatabase()
+        IO.File.Move(g_strMDBFileName, IO.Path.Combine(g_strMDBFolder, "WinSimplePasswordManager.mdb"))
+        Dim objSetup As New clsSetupMDB
+        Using tmr = FP_AnswerDialogs("キャンセル")
+            Assert.False(objSetup.Setup(False))
+        End Using
+        Assert.Equal("バージョンアップが中止されました。", objSetup.prpFatalErrMSG)
+        Assert.False(IO.File.Exists(g_strMDBFileName))
+    End Sub
+
 End Class

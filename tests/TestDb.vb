@@ -62,6 +62,82 @@ Friend Module TestDb
         Return tmr
     End Function
 
+    ''' <summary>GP_ShowDialog でメッセージ画面に押させるボタン(Text の先頭)。空なら既定のボタン。</summary>
+    Friend g_queAnswer As New Queue(Of String)
+
+    ''' <summary>
+    ''' 画面をモーダルで表示する objShow の間、タイマーの刻みごとに手順を1つ行う(False を返した手順は次の刻みでやり直す)。
+    ''' 手順が別の画面を開いている間は、次の手順はその画面の上で進む。開いたメッセージ画面は
+    ''' g_queAnswer のボタン(空なら既定のボタン)で閉じ、文言を g_lstDialogText に残す。
+    ''' </summary>
+    Friend Sub GP_ShowDialog(ByVal objShow As Action, ParamArray tblStep() As Func(Of Boolean))
+        Dim intStep As Integer = 0, intTick As Integer = 0, intBusyForms As Integer = -1
+        Dim blnPosted As Boolean = False
+        Dim objError As Exception = Nothing
+        g_lstDialogText.Clear()
+        Using tmr As New Timer With {.Interval = 100}
+            Dim objFail As Action(Of Exception) = Sub(ex)
+                                                      tmr.Stop()
+                                                      If objError Is Nothing Then objError = ex
+                                                      For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse().ToArray()
+                                                          f.Close()
+                                                      Next
+                                                  End Sub
+            '手順はタイマーの外で行う(手順が開いた画面の上でもタイマーが動くように)
+            Dim objRun As Action(Of Integer) = Sub(intForms)
+                                                   blnPosted = False
+                                                   Dim intNow As Integer = intStep, intSave As Integer = intBusyForms
+                                                   intStep += 1
+                                                   intBusyForms = intForms
+                                                   Try
+                                                       If Not tblStep(intNow)() Then intStep = intNow
+                                                   Catch ex As Exception
+                                                       objFail(ex)
+                                                   Finally
+                                                       intBusyForms = intSave
+                                                   End Try
+                                               End Sub
+            AddHandler tmr.Tick, Sub()
+                                     Try
+                                         intTick += 1
+                                         If intTick > 400 Then Throw New TimeoutException("手順 " & intStep.ToString & " で止まりました。" & String.Join(vbLf, g_lstDialogText))
+                                         Dim frmMsg As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.GetType() Is GetType(Form) AndAlso f.Visible)
+                                         If frmMsg IsNot Nothing Then
+                                             g_lstDialogText.Add(String.Join(vbLf, frmMsg.Controls.OfType(Of Label).Select(Function(l) l.Text)))
+                                             If g_queAnswer.Count = 0 Then frmMsg.AcceptButton.PerformClick() Else FP_FindButton(frmMsg, g_queAnswer.Dequeue()).PerformClick()
+                                         ElseIf intStep < tblStep.Length AndAlso Not blnPosted Then
+                                             '手順の途中では、その手順が新しい画面を開いた後だけ次へ進む
+                                             Dim intForms As Integer = Application.OpenForms.Cast(Of Form).Count(Function(f) f.Visible)
+                                             If intForms <= intBusyForms Then Exit Sub
+                                             blnPosted = True
+                                             Threading.SynchronizationContext.Current.Post(Sub(o) objRun(intForms), Nothing)
+                                         End If
+                                     Catch ex As Exception
+                                         objFail(ex)
+                                     End Try
+                                 End Sub
+            tmr.Start()
+            objShow()
+        End Using
+        g_queAnswer.Clear()
+        If objError IsNot Nothing Then Throw New Exception(objError.Message, objError)
+    End Sub
+
+    ''' <summary>開いている画面のうち型 T の最後のもの(無ければ Nothing)。</summary>
+    Friend Function FP_OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T).LastOrDefault(Function(f) f.Visible)
+    End Function
+
+    ''' <summary>登録画面と同じく ACCOUNT2/HISTORY2 と使い回し件数を登録する。</summary>
+    Friend Sub GP_AddAccounts(ParamArray tblItem() As g_typAccount2)
+        For Each objItem As g_typAccount2 In tblItem
+            Dim tblSQL() As String = FP_EntryInsertSQL(objItem)
+            Dim intP, intC As Integer
+            Assert.True(FP_UpdateDupPassInfo(0, 1, "", FP_GetEncordedString(objItem.Password(0)), intP, intC, "", tblSQL))
+            Assert.True(g_objClsOleDbIo.ExecuteSQL2OLE(tblSQL), g_objClsOleDbIo.prpFatalErrMSG)
+        Next
+    End Sub
+
     Private Function FP_FindButton(ByVal ctl As Control, ByVal strText As String) As Button
         For Each c As Control In ctl.Controls
             If TypeOf c Is Button AndAlso c.Text.StartsWith(strText) Then Return DirectCast(c, Button)
