@@ -25,6 +25,7 @@ Public Class JobTest
                 Assert.Equal(If(strPass = "s3cret", 0, 1), g_lstDialogText.Count)
             End Using
         Next
+        g_intLoginMode = 0 : g_strLoginPassword = ""
     End Sub
 
     <Fact>
@@ -252,6 +253,80 @@ Public Class JobTest
         g_intCloudSyncStyle = 0
         Dim objRead As g_typAccount2 = Nothing
         Assert.True(FP_GetAccountValue(1, "", objRead))
+    End Sub
+
+    <Fact>
+    Public Sub Restore_TakesABackupAndRefusesAnotherFile()
+        FP_SetupNewDatabase()
+        GP_AddAccounts(FP_NewItem(1, "pw1"))
+        g_strBackUpPath = IO.Directory.CreateDirectory(IO.Path.Combine(g_strMDBFolder, "backup")).FullName
+        Using tmr = FP_AnswerDialogs("OK")
+            Assert.True(FP_MDB_BackUp(Nothing))
+        End Using
+        Dim strBackup As String = IO.Path.Combine(g_strBackUpPath, Today.ToString("yyyyMMdd"), "WinSimplePasswordManager2.mdb")
+        Dim strOther As String = IO.Path.Combine(g_strMDBFolder, "other.mdb")
+        IO.File.Copy(strBackup, strOther)
+        GP_AddAccounts(FP_NewItem(2, "pw2"))
+        Dim lstText As New List(Of String)
+        For Each strFile As String In {strOther, strBackup}
+            Using frm As New frmListForm
+                GP_ShowDialog(Sub() frm.ShowDialog(),
+                              Function() frm.DGV_ICHIRAN.Rows.Count <> 0,
+                              Function()
+                                  frm.MNU_RESTORE.PerformClick()
+                                  Return True
+                              End Function,
+                              Function()
+                                  'ファイル選択画面(Mono の OpenFileDialog)でファイル名を入れて開く
+                                  Dim dlg As Form = Application.OpenForms.Cast(Of Form).Last(Function(f) f.GetType().Name = "DialogForm")
+                                  dlg.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
+                                  dlg.Controls.OfType(Of Button).First(Function(c) c.Text = "Open").PerformClick()
+                                  Return True
+                              End Function,
+                              Function()
+                                  If frm.Visible Then frm.Close()
+                                  Return True
+                              End Function)
+            End Using
+            lstText.AddRange(g_lstDialogText)
+        Next
+        Dim objRead As g_typAccount2 = Nothing
+        Assert.True(FP_GetAccountValue(1, "", objRead))
+        Assert.False(FP_GetAccountValue(2, "", objRead))
+        Assert.Equal({"リストア元のファイル名が本処理用ではありません。", "データベースのリストアを行ないました。" & vbCrLf & "起動し直す必要があるため、一旦終了します。"}, lstText)
+    End Sub
+
+    <Fact>
+    Public Sub Run_BackupFromTheListLeavesNoUnbackedUpdateCountAtTheEnd()
+        FP_SetupNewDatabase()
+        GP_AddAccounts(FP_NewItem(1, "pw"))
+        With My.Settings
+            .DatabasePath = g_strDataBasePath
+            .BackupPath = IO.Directory.CreateDirectory(IO.Path.Combine(g_strMDBFolder, "backup")).FullName
+            .UnBackupUpdateCnt = 1
+            .StartTaskTrayMode = False
+            .CloudSyncStyle = 0
+        End With
+        Dim intCount As Integer
+        Using frm As New frmBaseForm
+            GP_ShowDialog(Sub() GetType(frmBaseForm).GetMethod("GP_Run", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, Nothing),
+                          Function() FP_OpenForm(Of frmListForm)()?.DGV_ICHIRAN.Rows.Count = 1,
+                          Function()
+                              '保存と同じく更新を2回
+                              g_blnUpdateMDB = True
+                              g_blnUpdateMDB = True
+                              intCount = g_intUnBackupUpdateCnt
+                              FP_OpenForm(Of frmListForm)().MNU_BACKUP.PerformClick()
+                              Return True
+                          End Function,
+                          Function()
+                              FP_OpenForm(Of frmListForm)().Close()
+                              Return True
+                          End Function)
+        End Using
+        Assert.Equal(3, intCount)
+        Assert.Equal(0, My.Settings.UnBackupUpdateCnt)
+        Assert.Contains(g_lstDialogText, Function(s) s.StartsWith("バックアップが完了しました。"))
     End Sub
 
 End Class
