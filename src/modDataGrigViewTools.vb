@@ -127,13 +127,14 @@ Friend Module modDataGrigViewTools
     Friend Sub DGV_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
         Dim dgv As DataGridView = DirectCast(sender, DataGridView)
         Dim col As DataGridViewColumn = dgv.Columns(e.ColumnIndex)
+        '前に並べ替えた列の印は消す(印は最後に並べ替えた列だけ)
+        For Each colOther As DataGridViewColumn In dgv.Columns
+            If colOther IsNot col Then colOther.HeaderCell.SortGlyphDirection = SortOrder.None
+        Next
         If col.SortMode <> DataGridViewColumnSortMode.Programmatic OrElse col.Tag Is Nothing Then Exit Sub
         Dim enmOrder As SortOrder = If(col.HeaderCell.SortGlyphDirection = SortOrder.Ascending, SortOrder.Descending, SortOrder.Ascending)
         dgv.Sort(dgv.Columns(CInt(col.Tag)), If(enmOrder = SortOrder.Ascending,
                  System.ComponentModel.ListSortDirection.Ascending, System.ComponentModel.ListSortDirection.Descending))
-        For Each colOther As DataGridViewColumn In dgv.Columns
-            colOther.HeaderCell.SortGlyphDirection = SortOrder.None
-        Next
         col.HeaderCell.SortGlyphDirection = enmOrder
     End Sub
 
