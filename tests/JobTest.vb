@@ -36,6 +36,7 @@ Public Class JobTest
         GP_AddAccounts(FP_NewItem(1, "same"), FP_NewItem(2, "same"), objLocal)
         g_strBackUpPath = IO.Directory.CreateDirectory(IO.Path.Combine(g_strMDBFolder, "backup")).FullName
         g_blnUpdateMDB = False
+        Dim strSightNaiyou As String = g_tblSightNaiyou(0)
         Dim blnResetJenre, blnResetList As Boolean
         Dim blnSaved As Boolean
         GP_ShowDialog(Sub() blnSaved = FP_ShowOption(Nothing, False, blnResetJenre, blnResetList),
@@ -56,6 +57,8 @@ Public Class JobTest
         Assert.True(FP_GetOption(""))
         Assert.Equal("new@example.com", g_strMainMailAddr)
         Assert.Equal("見出し①", g_tblSightNaiyou(0))
+        '新しいデータベースの既定値になるので戻す
+        g_strMainMailAddr = "" : g_tblSightNaiyou(0) = strSightNaiyou
     End Sub
 
     <Fact>
@@ -324,6 +327,7 @@ Public Class JobTest
                               Return True
                           End Function)
         End Using
+        g_objFormBase = Nothing
         Assert.Equal(3, intCount)
         Assert.Equal(0, My.Settings.UnBackupUpdateCnt)
         Assert.Contains(g_lstDialogText, Function(s) s.StartsWith("バックアップが完了しました。"))
