@@ -17,10 +17,7 @@ Public Class JobTest
                                   dlg.BTN_OK.PerformClick()
                                   Return True
                               End Function,
-                              Function()
-                                  If dlg.Visible Then dlg.Close()
-                                  Return True
-                              End Function)
+                              FP_CloseStep(dlg))
                 Assert.Equal(strPass = "s3cret", dlg.prpLogined)
                 Assert.Equal(If(strPass = "s3cret", 0, 1), g_lstDialogText.Count)
             End Using
@@ -34,7 +31,7 @@ Public Class JobTest
         Dim objLocal As g_typAccount2 = FP_NewItem(3, "same")
         objLocal.LocalAccount = True
         GP_AddAccounts(FP_NewItem(1, "same"), FP_NewItem(2, "same"), objLocal)
-        g_strBackUpPath = IO.Directory.CreateDirectory(IO.Path.Combine(g_strMDBFolder, "backup")).FullName
+        g_strBackUpPath = FP_SubFolder("backup")
         g_blnUpdateMDB = False
         Dim strSightNaiyou As String = g_tblSightNaiyou(0)
         Dim blnResetJenre, blnResetList As Boolean
@@ -82,10 +79,7 @@ Public Class JobTest
                               Return True
                           End Function,
                           Function() Clipboard.GetText() = "",
-                          Function()
-                              dlg.Close()
-                              Return True
-                          End Function)
+                          FP_CloseStep(dlg))
         End Using
         g_intClearCopySec = intClearCopySec
         Assert.Equal({"bob", "pw#1"}, lstClip)
@@ -100,10 +94,7 @@ Public Class JobTest
             dlg.prpTourokuNo = intTourokuNo
             dlg.prpItem = objItem
             GP_ShowDialog(Sub() dlg.ShowDialog(),
-                          Function()
-                              dlg.MNU_DELETE.PerformClick()
-                              Return True
-                          End Function)
+                          FP_Click(dlg.MNU_DELETE))
         End Using
     End Sub
 
@@ -154,10 +145,7 @@ Public Class JobTest
         Using frm As New frmListForm
             GP_ShowDialog(Sub() frm.ShowDialog(),
                           Function() frm.DGV_ICHIRAN.Rows.Count = 3,
-                          Function()
-                              frm.MNU_KENSAKU.PerformClick()
-                              Return True
-                          End Function,
+                          FP_Click(frm.MNU_KENSAKU),
                           Function()
                               Dim dlg As dlgSearchForm = FP_OpenForm(Of dlgSearchForm)()
                               dlg.CBO_KOUMOKU.SelectedIndex = 0
@@ -195,14 +183,8 @@ Public Class JobTest
                               dlg.BTN_UP.PerformClick()
                               Return True
                           End Function,
-                          Function()
-                              dlg.BTN_OK.PerformClick()
-                              Return True
-                          End Function,
-                          Function()
-                              If dlg.Visible Then dlg.Close()
-                              Return True
-                          End Function)
+                          FP_Click(dlg.BTN_OK),
+                          FP_CloseStep(dlg))
         End Using
         Dim strJenre As String = FP_GetJenreText(4, 9999)
         Assert.Equal({"分類" & vbTab & "№" & vbTab & "タイトル" & vbTab & "ID①" & vbTab & "パスワード",
@@ -217,10 +199,7 @@ Public Class JobTest
         Using frm As New frmListForm
             GP_ShowDialog(Sub() frm.ShowDialog(),
                           Function() frm.DGV_ICHIRAN.Rows.Count = 1,
-                          Function()
-                              frm.MNU_TASKTRAY.PerformClick()
-                              Return True
-                          End Function)
+                          FP_Click(frm.MNU_TASKTRAY))
             Assert.Equal(2, frm.prpExitMode)
         End Using
         g_blnStartTaskTrayMode = True
@@ -228,10 +207,7 @@ Public Class JobTest
         For Each strMenu As String In {"CMS_RETURN_NORMAL", "CMS_QUIT"}
             Using frm As New frmTaskTray
                 GP_ShowDialog(Sub() frm.ShowDialog(),
-                              Function()
-                                  CType(frm.ContextMenuStrip1.Items(strMenu), ToolStripMenuItem).PerformClick()
-                                  Return True
-                              End Function)
+                              FP_Click(frm.ContextMenuStrip1.Items(strMenu)))
                 Assert.Equal(If(strMenu = "CMS_QUIT", 9, 1), frm.prpExitMode)
                 Assert.Equal(strMenu = "CMS_QUIT", g_blnStartTaskTrayMode)
             End Using
@@ -243,7 +219,7 @@ Public Class JobTest
     Public Sub CloudFolder_CopiesOutAndANewerCloudCopyComesIn()
         FP_SetupNewDatabase()
         GP_AddAccounts(FP_NewItem(1, "pw"))
-        g_strCloudSyncFolder = IO.Directory.CreateDirectory(IO.Path.Combine(g_strMDBFolder, "cloud")).FullName
+        g_strCloudSyncFolder = FP_SubFolder("cloud")
         g_intCloudSyncStyle = 3
         Dim objSetup As New clsSetupMDB
         Assert.True(objSetup.OutputFromCloud(), objSetup.prpFatalErrMSG)
@@ -262,7 +238,7 @@ Public Class JobTest
     Public Sub Restore_TakesABackupAndRefusesAnotherFile()
         FP_SetupNewDatabase()
         GP_AddAccounts(FP_NewItem(1, "pw1"))
-        g_strBackUpPath = IO.Directory.CreateDirectory(IO.Path.Combine(g_strMDBFolder, "backup")).FullName
+        g_strBackUpPath = FP_SubFolder("backup")
         Using tmr = FP_AnswerDialogs("OK")
             Assert.True(FP_MDB_BackUp(Nothing))
         End Using
@@ -275,10 +251,7 @@ Public Class JobTest
             Using frm As New frmListForm
                 GP_ShowDialog(Sub() frm.ShowDialog(),
                               Function() frm.DGV_ICHIRAN.Rows.Count <> 0,
-                              Function()
-                                  frm.MNU_RESTORE.PerformClick()
-                                  Return True
-                              End Function,
+                              FP_Click(frm.MNU_RESTORE),
                               Function()
                                   'ファイル選択画面(Mono の OpenFileDialog)でファイル名を入れて開く
                                   Dim dlg As Form = Application.OpenForms.Cast(Of Form).Last(Function(f) f.GetType().Name = "DialogForm")
@@ -286,10 +259,7 @@ Public Class JobTest
                                   dlg.Controls.OfType(Of Button).First(Function(c) c.Text = "Open").PerformClick()
                                   Return True
                               End Function,
-                              Function()
-                                  If frm.Visible Then frm.Close()
-                                  Return True
-                              End Function)
+                              FP_CloseStep(frm))
             End Using
             lstText.AddRange(g_lstDialogText)
         Next
@@ -305,7 +275,7 @@ Public Class JobTest
         GP_AddAccounts(FP_NewItem(1, "pw"))
         With My.Settings
             .DatabasePath = g_strDataBasePath
-            .BackupPath = IO.Directory.CreateDirectory(IO.Path.Combine(g_strMDBFolder, "backup")).FullName
+            .BackupPath = FP_SubFolder("backup")
             .UnBackupUpdateCnt = 1
             .StartTaskTrayMode = False
             .CloudSyncStyle = 0

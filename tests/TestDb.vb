@@ -123,6 +123,27 @@ Friend Module TestDb
         If objError IsNot Nothing Then Throw New Exception(objError.Message, objError)
     End Sub
 
+    ''' <summary>データフォルダの下に作ったフォルダ(バックアップ先・クラウド同期フォルダ用)。</summary>
+    Friend Function FP_SubFolder(ByVal strName As String) As String
+        Return IO.Directory.CreateDirectory(IO.Path.Combine(g_strMDBFolder, strName)).FullName
+    End Function
+
+    ''' <summary>ボタンやメニューを押す手順。</summary>
+    Friend Function FP_Click(ByVal objItem As Object) As Func(Of Boolean)
+        Return Function()
+                   objItem.PerformClick()
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>画面がまだ開いていれば閉じる手順。</summary>
+    Friend Function FP_CloseStep(ByVal frm As Form) As Func(Of Boolean)
+        Return Function()
+                   If frm.Visible Then frm.Close()
+                   Return True
+               End Function
+    End Function
+
     ''' <summary>開いている画面のうち型 T の最後のもの(無ければ Nothing)。</summary>
     Friend Function FP_OpenForm(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).LastOrDefault(Function(f) f.Visible)
