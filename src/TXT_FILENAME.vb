@@ -90,9 +90,12 @@ Public Class TXT_FILENAME
         ' FP_GetLengthShowable replaces Text with its test string and then empties it.
         ' g_strFileName is left as it was.
         g_intDispFileNameBytes = FP_GetLengthShowable(Me)
-        Dim wContextMenuStrip As New ContextMenuStrip
-        Me.ContextMenuStrip = wContextMenuStrip
+        If Not g_blnUseContextMenu Then
+            Dim wContextMenuStrip As New ContextMenuStrip
+            Me.ContextMenuStrip = wContextMenuStrip
+        End If
         ToolTip1.SetToolTip(Me, g_strToolTipText)
+        If g_strFileName.Length Then GP_SetFileName(g_strFileName)
     End Sub
 
     ''' <summary>
