@@ -80,6 +80,7 @@ Friend Class clsMakeNewMdb
             g_strFatalErrMSG = "MDBデータベースが作成できません。" & vbCrLf
             g_strFatalErrMSG &= strMDBFilename & vbCrLf
             g_strFatalErrMSG &= ex.Message
+            GP_ReleaseComObject(objDBEngine)
             Return False
         End Try
 
