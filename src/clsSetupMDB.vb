@@ -146,7 +146,7 @@ Friend Class clsSetupMDB
             End If
         Catch ex As Exception
             g_strFatalErrMSG = strMsg + vbCrLf
-            g_strFatalErrMSG += g_strMDBFolder + vbCrLf
+            g_strFatalErrMSG += strBaseFolder + vbCrLf
             g_strFatalErrMSG += ex.Message
             Return False
         End Try
@@ -169,7 +169,7 @@ Friend Class clsSetupMDB
             Return True
         Catch ex As Exception
             g_strFatalErrMSG = strMsg + vbCrLf
-            g_strFatalErrMSG += g_strMDBFolder + vbCrLf
+            g_strFatalErrMSG += strFolder + vbCrLf
             g_strFatalErrMSG += ex.Message
             Return False
         End Try
