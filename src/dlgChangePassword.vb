@@ -263,19 +263,20 @@ Friend Class dlgChangePassword
     ' Stop first so a pending tick cannot clear the clipboard a second time.
     If Timer1.Enabled Then Timer1.Stop()
 
-    ' Clipboard.Clear can throw while another process holds the clipboard. The error is ignored so
-    ' the status text below is still updated.
+    ' Clipboard.Clear can throw while another process holds the clipboard. The status text then
+    ' reports the failure and the timer is restarted so the clear is tried again.
     Try
       'クリップボードのクリア
       Clipboard.Clear()
+      STS_GUIDE.Text = "クリップボードをクリアしました。(コピーモードのキャンセル)"
+    Catch excp As Exception
+      STS_GUIDE.Text = "クリップボードをクリアできませんでした。(" & g_intClearCopySec.ToString() & "秒後に再試行します)"
+      Timer1.Start()
+    Finally
       '背景色、文字色リセット
       For Each btnItem As Button In g_tblCopyButton
         btnItem.BackColor = g_ColorCoptButtonNorm
       Next
-    Catch excp As Exception
-
-    Finally
-      STS_GUIDE.Text = "クリップボードをクリアしました。(コピーモードのキャンセル)"
       StatusStrip1.Refresh()
       ' Pending messages are processed so the status text appears even when this runs during
       ' closing.
