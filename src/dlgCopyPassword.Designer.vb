@@ -151,7 +151,7 @@ Partial Class dlgCopyPassword
         Me.TXT_MEMO.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.TXT_MEMO.ForeColor = System.Drawing.Color.Blue
         Me.TXT_MEMO.Location = New System.Drawing.Point(6, 17)
-        Me.TXT_MEMO.Multiline = True
+        Me.TXT_MEMO.Multiline = False
         Me.TXT_MEMO.Name = "TXT_MEMO"
         Me.TXT_MEMO.PasswordChar = Global.Microsoft.VisualBasic.ChrW(9679)
         Me.TXT_MEMO.ReadOnly = True

@@ -159,6 +159,7 @@ Friend Class dlgCopyPassword
             Else
                 TXT_MEMO.PasswordChar = "●"c
             End If
+            TXT_MEMO.Multiline = CHK_MEMO.Checked
         End If
     End Sub
 
@@ -363,6 +364,8 @@ Friend Class dlgCopyPassword
         Else
             TXT_MEMO.PasswordChar = "●"c
         End If
+        ' The mask shows only on a single-line box; an unmasked memo is shown line by line.
+        TXT_MEMO.Multiline = g_objItem.NoMaskMemo
         '--- 削除済みの場合はその旨を表示する
         GP_ShowCautionLabel(LBL_DELETED, g_blnDeleted, g_objItem)
         CHK_CLOSE_PWCOPY.Checked = g_objItem.ClosePwCopy

@@ -124,6 +124,7 @@ Partial Class dlgEntryPassword
         Else
             TXT_MEMO.PasswordChar = "●"c
         End If
+        TXT_MEMO.Multiline = CHK_MEMO.Checked
     End Sub
 
     '// 分類ラベル押下処理

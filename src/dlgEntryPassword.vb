@@ -296,6 +296,8 @@ Partial Friend Class dlgEntryPassword
         Else
             TXT_MEMO.PasswordChar = "●"c
         End If
+        ' The mask shows only on a single-line box; an unmasked memo is edited line by line.
+        TXT_MEMO.Multiline = CHK_MEMO.Checked
 
 
         ' The list-order label and its spinner share one tooltip text.
