@@ -292,8 +292,9 @@ Friend Class dlgCopyPassword
 
     Private Sub GP_CancelCopy()
         If Me.Timer1.Enabled Then Me.Timer1.Stop()
-        ' The index becomes -1 only if Clipboard.Clear succeeds. If Clear throws, it stays 0 and
-        ' the button colours are left alone, but the status text is still replaced.
+        ' The index becomes -1 only if Clipboard.Clear succeeds. If Clear throws, it stays 0, the
+        ' button colours are left alone, the cancel item stays visible and the status text reports
+        ' the failure.
         g_intCopyItem = 0
         Try
             System.Windows.Forms.Clipboard.Clear()
@@ -301,11 +302,12 @@ Friend Class dlgCopyPassword
             For Each objButton As Button In g_tblCopyButton
                 objButton.BackColor = g_ColorCoptButtonNorm
             Next
-        Catch ex As Exception
-            ' Nop
-        Finally
             MNU_CANCEL_COPY.Visible = False
             STS_GUIDE.Text = "クリップボードをクリアしました。(コピーモードのキャンセル)"
+        Catch ex As Exception
+            MNU_CANCEL_COPY.Visible = True
+            STS_GUIDE.Text = "クリップボードをクリアできませんでした。(" & ex.Message & ")"
+        Finally
             StatusStrip1.Refresh()
             ' Pump messages so the status strip repaints before control returns.
             System.Windows.Forms.Application.DoEvents()
