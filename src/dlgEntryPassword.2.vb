@@ -28,9 +28,8 @@ Partial Class dlgEntryPassword
     Private Sub CBO_AC_JENRE1_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles CBO_AC_JENRE1.SelectedIndexChanged
 
         '// メールアドレスが未登録の場合
-        If g_objItem.EMail.Length = 0 Then
-            ' This tests the stored e-mail of the entry, but the value copied below is the current
-            ' text of the e-mail box.
+        If TXT_EMAIL.Text.ToString.Trim.Length = 0 Then
+            ' This tests the current text of the e-mail box, which is the value copied below.
             Return
         End If
 
@@ -356,9 +355,9 @@ Partial Class dlgEntryPassword
 
     '// 数字文字のみを入力可とする
     Private Sub TXT_SEQ2_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
-        ' Control keys such as Backspace sort below "0" and are rejected as well, so only the
-        ' digits 0 to 9 get through.
-        If e.KeyChar < "0" OrElse e.KeyChar > "9" Then
+        ' Control keys such as Backspace are let through; other characters outside the digits
+        ' 0 to 9 are rejected.
+        If (e.KeyChar < "0" OrElse e.KeyChar > "9") AndAlso Not Char.IsControl(e.KeyChar) Then
             '// 半角数字以外の入力は禁止
             e.Handled = True
         End If
@@ -436,25 +435,30 @@ Partial Class dlgEntryPassword
             Timer1.Stop()
         End If
         '// クリップボードをクリアする (メモ帳に貼り付け済みの場合は貼り付け済みの内容は表示される)
+        Dim blnCleared As Boolean = False
         Try
-            ' If clearing the clipboard throws, the copy item and button colors are left as they
-            ' were, but the Finally block still hides the cancel menu and reports the clipboard as
-            ' cleared.
-            Clipboard.Clear()
+            ' The copy item and button colors are reset first; if clearing the clipboard throws,
+            ' the cancel menu stays visible and the status reports that it was not cleared.
             g_intCopyItem = -1
             '// コピーボタンの色を元に戻す
 
             For Each objControl As Button In g_tblCopyButton
                 objControl.BackColor = g_ColorCoptButtonNorm
             Next
+            Clipboard.Clear()
+            blnCleared = True
         Catch ex As System.Exception
 
         Finally
             '// コピーモードキャンセルのメニューを非表示に
-            MNU_CANCEL_COPY.Visible = False
+            MNU_CANCEL_COPY.Visible = Not blnCleared
 
             '// ステータスバーへの応答メッセージ
-            STS_GUIDE.Text = "クリップボードをクリアしました。(コピーモードのキャンセル)"
+            If blnCleared Then
+                STS_GUIDE.Text = "クリップボードをクリアしました。(コピーモードのキャンセル)"
+            Else
+                STS_GUIDE.Text = "クリップボードをクリアできませんでした。"
+            End If
 
             '// コントロールの再描画とメッセージループの実行
             StatusStrip1.Refresh()
