@@ -177,7 +177,8 @@ Partial Friend Class dlgEntryPassword
         If Me.CBO_AC_JENRE1.SelectedIndex >= 1 Then
             ' Two account IDs may not share the same chosen type.
             If Me.CBO_AC_JENRE1.SelectedIndex = Me.CBO_AC_JENRE2.SelectedIndex _
-        OrElse Me.CBO_AC_JENRE1.SelectedIndex = Me.CBO_AC_JENRE3.SelectedIndex Then
+        OrElse Me.CBO_AC_JENRE1.SelectedIndex = Me.CBO_AC_JENRE3.SelectedIndex _
+        OrElse (Me.CBO_AC_JENRE2.SelectedIndex >= 1 AndAlso Me.CBO_AC_JENRE2.SelectedIndex = Me.CBO_AC_JENRE3.SelectedIndex) Then
                 Call GP_AppendMessage(strErrMSG, "「アカウントID」の種別が重複しています。")
             End If
         Else
@@ -409,6 +410,8 @@ Partial Friend Class dlgEntryPassword
                 ' differs from the stored one. A same-day change keeps ChangeYmd(0), so its due
                 ' date would come out unchanged.
                 .NextChange = FP_SumNextChgDate(.ChangeYmd(0), Me.CBO_UPD_INTERVAL.SelectedIndex)
+            Else
+                .NextChange = g_objItem.NextChange
             End If
             '----------------------------------------------------------
             .LocalAccount = Me.CHK_LOCAL_ACCOUNT.Checked            'Active Directory無関係のアカウント
