@@ -193,7 +193,7 @@ Friend Class dlgExportText
 			Next intCel
 			' Moves the current row along with the data, so repeated clicks keep moving the same
 			' item.
-			.Rows(intRow - 1).Cells(0).Selected = True	' 無いと選択がはずれる
+			.CurrentCell = .Rows(intRow - 1).Cells(0)	' 無いと選択がはずれる
 		End With
 	End Sub
 
@@ -209,7 +209,7 @@ Friend Class dlgExportText
 				.Rows(intRow).Cells(intCel).Value = .Rows(intRow + 1).Cells(intCel).Value
 				.Rows(intRow + 1).Cells(intCel).Value = objRow.Cells(intCel).Value
 			Next intCel
-			.Rows(intRow + 1).Cells(0).Selected = True	' 無いと選択がはずれる
+			.CurrentCell = .Rows(intRow + 1).Cells(0)	' 無いと選択がはずれる
 		End With
 	End Sub
 
