@@ -197,7 +197,7 @@ Partial Friend Class dlgEntryPassword
         '■メールアドレス
         strWork1 = FP_GetTextFromControl(Me.TXT_EMAIL)
         If strWork1.Length <> 0 Then
-            If Not Regex.IsMatch(strWork1, "^[A-Z0-9._%+-]+@[A-Z0-9.-]+\.[A-Z]{2,4}$", RegexOptions.IgnoreCase) Then
+            If Not Regex.IsMatch(strWork1, "^[A-Z0-9._%+-]+@[A-Z0-9.-]+\.[A-Z]{2,}$", RegexOptions.IgnoreCase) Then
                 Call GP_AppendMessage(strErrMSG, "「メールアドレス」が正しくありません。")
             End If
         End If

@@ -415,6 +415,7 @@ GOTO_ERR:
         ' intAccountNo starts at -1, so this makes an empty array. Each accepted row then grows it
         ' by one.
         ReDim g_tblAccountItem(intAccountNo)
+        Dim tblRowNo(intAccountNo) As Integer 'エントリーごとのシート行
 
         Do While intRow <= intEndRow
             '項目順に読み出し
@@ -432,6 +433,8 @@ GOTO_ERR:
             'アカウント連番
             intAccountNo += 1
             ReDim Preserve g_tblAccountItem(intAccountNo)
+            ReDim Preserve tblRowNo(intAccountNo)
+            tblRowNo(intAccountNo) = intRow
             '項目の初期化
             Call GP_InitAccountValue(g_tblAccountItem(intAccountNo))
 
@@ -573,7 +576,7 @@ GOTO_SKIPE1:
             strItemName = "「メールアドレス(O)"
             strWork = FP_GetTextFromCell(objSH.Cells(intRow, 15))
             If strWork.Length Then
-                If Regex.IsMatch(strWork, "^[A-Z0-9._%+-]+@[A-Z0-9.-]+\.[A-Z]{2,4}$", RegexOptions.IgnoreCase) = False Then
+                If Regex.IsMatch(strWork, "^[A-Z0-9._%+-]+@[A-Z0-9.-]+\.[A-Z]{2,}$", RegexOptions.IgnoreCase) = False Then
                     strCellData = strJenreNo & strItemName & "」が正しくありません。"
                     Call GP_AppendMessage(strErrMSG, strCellData)
                     GoTo GOTO_SKIPE2
@@ -744,7 +747,7 @@ GOTO_NEXT:
         intDataBaseIndex = 0
 
         Do While intDataBaseIndex <= intAccountNo
-            intRow = intDataBaseIndex + g_cnsFirstDataRow
+            intRow = tblRowNo(intDataBaseIndex)
             strCellData = intRow.ToString & "行目、" '記録しておく
             Dim strItemName As String = g_tblAccountItem(intDataBaseIndex).Title
             '名称の重複チェック

@@ -372,7 +372,7 @@ Exit_Sub:
         Else
             If System.Text.RegularExpressions.Regex.IsMatch( _
                         strEmail, _
-                        "^[A-Z0-9._%+-]+@[A-Z0-9.-]+\.[A-Z]{2,4}$", _
+                        "^[A-Z0-9._%+-]+@[A-Z0-9.-]+\.[A-Z]{2,}$", _
                         System.Text.RegularExpressions.RegexOptions.IgnoreCase) = False _
               Then
                 GP_AppendMessage(strErrMSG, "基本：「メールアドレス」が正しくありません。")
