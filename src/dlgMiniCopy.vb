@@ -237,7 +237,7 @@ Friend Class dlgMiniCopy
         ' so changing a TabIndex in the designer redirects what gets copied.
         Dim ix As Integer = btn.TabIndex
 
-        Clipboard.SetText(g_tblCopyText(ix))
+        If String.IsNullOrEmpty(g_tblCopyText(ix)) Then Clipboard.Clear() Else Clipboard.SetText(g_tblCopyText(ix))
         g_tblCopyStatus(ix) = 2
 
         Call GP_SetButtonBackColor(ix)
@@ -525,19 +525,19 @@ Friend Class dlgMiniCopy
             Timer1.Stop()
         End If
         ' Clipboard.Clear can throw when another process holds the clipboard; the Finally
-        ' block still hides the cancel button and sets the message.
+        ' block still hides the cancel button, and the message tells whether the clear worked.
         Try
             Clipboard.Clear() ' クリップボードをクリア
+            '----< " ステータスバーのメッセージを設定 " >-----------------------------------
+            STS_GUIDE.Text = "クリップボードをクリアしました。(コピーモードのキャンセル)"
             '----< " コピーしたボタンの色を戻す " >-----------------------------------
             For Each btn As Button In g_tblButton
                 btn.BackColor = g_ColorCoptButtonNorm
             Next
         Catch ex As Exception
-
+            STS_GUIDE.Text = "クリップボードをクリアできませんでした。(" & ex.Message & ")"
         Finally
             BTN_CANCEL_COPY.Visible = False
-            '----< " ステータスバーのメッセージを設定 " >-----------------------------------
-            STS_GUIDE.Text = "クリップボードをクリアしました。(コピーモードのキャンセル)"
             '----< " すぐに表示更新するために呼び出し " >-----------------------------------
             StatusStrip1.Refresh() ' ステータスメッセージを既存のメッセージに更新                
             ' Refresh and DoEvents paint the message at once, even when the caller closes the
