@@ -593,14 +593,15 @@ Friend Class dlgMiniList
 
         With PNL_SYORITYU
             ' リストの中央に[処理中ですパネル]を表示
-            If .Location <> pointSyorityu Then
-                ' 位置設定
-                .Location = New Point(DGV_ICHIRAN.Left _
+            Dim pointCenter As Point = New Point(DGV_ICHIRAN.Left _
                                                 + ((DGV_ICHIRAN.Width - .Width) \ 2), _
                                             DGV_ICHIRAN.Top _
                                                 + ((DGV_ICHIRAN.Height - .Height) \ 2))
+            If pointCenter <> pointSyorityu Then
+                ' 位置設定
+                .Location = pointCenter
                 ' 位置設定省略用に値を保存
-                pointSyorityu = .Location
+                pointSyorityu = pointCenter
                 ' Refresh paints the panel before the blocking query runs.
                 .Refresh()
             End If
