@@ -259,6 +259,10 @@ Exit_Sub:
 
         '更新処理
         If FP_UpdateParam(blnAccNoMaskMemo) = False Then
+            'グリッドへの行追加を再び有効にする
+            DGV_JENRE.AllowUserToAddRows = True
+            DGV_ID_SYU.AllowUserToAddRows = True
+
             Exit Sub 'キャンセル
         End If
 
