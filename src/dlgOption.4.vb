@@ -667,6 +667,11 @@ Partial Friend Class dlgOption
             End Try
             FP_UpdateOption = False
 
+        Finally
+            If Not objDBCon Is Nothing Then
+                objDBCon.Close()
+            End If
+
         End Try
 
     End Function
