@@ -120,12 +120,13 @@ Partial Friend Class dlgOption
                    tblMasterMdb(intIndexMst).TourokuKbn = 9 Then
                     '削除となっているフラグは何もしない
                 Else
-                    ' Only the name and sequence columns (4 and 5) decide whether an UPDATE is
-                    ' needed. The loop below then writes just the columns from 4 up whose values
-                    ' differ. A change to the deleted tick alone does not produce an UPDATE here.
+                    ' The name and sequence columns (4 and 5) and the deleted tick decide whether an
+                    ' UPDATE is needed. The loop below then writes just the columns from 4 up whose
+                    ' values differ. The deleted tick is written through the registration flag.
                     If tblMasterGrid(intIndexSortGrid).tblFld(4) <> tblMasterMdb(intIndexMst).tblFld(4) OrElse
-                       tblMasterGrid(intIndexSortGrid).tblFld(5) <> tblMasterMdb(intIndexMst).tblFld(5) Then
-                        strSql = FP_SqlUpdateCommon("[MST_JENRE2]", 2, False)
+                       tblMasterGrid(intIndexSortGrid).tblFld(5) <> tblMasterMdb(intIndexMst).tblFld(5) OrElse
+                       (tblMasterGrid(intIndexSortGrid).TourokuKbn = 9) <> (tblMasterMdb(intIndexMst).TourokuKbn = 9) Then
+                        strSql = FP_SqlUpdateCommon("[MST_JENRE2]", If(tblMasterGrid(intIndexSortGrid).TourokuKbn = 9, 9, 2), False)
                         For fld_index As Integer = 4 To max_fld_index
                             If tblMasterGrid(intIndexSortGrid).tblFld(fld_index) <> tblMasterMdb(intIndexMst).tblFld(fld_index) Then
                                 strSql &= "," & g_tblFld_MST_JENRE2(fld_index) & "="
@@ -281,8 +282,9 @@ Partial Friend Class dlgOption
                     '削除となっているフラグは何もしない
                 Else
                     If tblMasterGrid(intIndexSortGrid).tblFld(4) <> tblMasterMdb(intIndexMst).tblFld(4) OrElse
-                       tblMasterGrid(intIndexSortGrid).tblFld(5) <> tblMasterMdb(intIndexMst).tblFld(5) Then
-                        strSql = FP_SqlUpdateCommon("[MST_ID_SYU2]", 2, False)
+                       tblMasterGrid(intIndexSortGrid).tblFld(5) <> tblMasterMdb(intIndexMst).tblFld(5) OrElse
+                       (tblMasterGrid(intIndexSortGrid).TourokuKbn = 9) <> (tblMasterMdb(intIndexMst).TourokuKbn = 9) Then
+                        strSql = FP_SqlUpdateCommon("[MST_ID_SYU2]", If(tblMasterGrid(intIndexSortGrid).TourokuKbn = 9, 9, 2), False)
                         For fld_index As Integer = 4 To max_fld_index
                             If tblMasterGrid(intIndexSortGrid).tblFld(fld_index) <> tblMasterMdb(intIndexMst).tblFld(fld_index) Then
                                 strSql &= "," & g_tblFld_MST_ID_SYU2(fld_index) & "="
@@ -411,8 +413,9 @@ Partial Friend Class dlgOption
                                    MessageBoxIcon.Exclamation,
                                    MessageBoxDefaultButton.Button1)
         Else
-            Dim frmShwDupPass As New dlgShowDupPass
-            frmShwDupPass.ShowDialog(Me)
+            Using frmShwDupPass As New dlgShowDupPass
+                frmShwDupPass.ShowDialog(Me)
+            End Using
         End If
     End Sub
 
