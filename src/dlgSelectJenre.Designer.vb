@@ -97,6 +97,7 @@ Partial Class dlgSelectJenre
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
+        Me.CancelButton = Me.BTN_CANCEL
         Me.ClientSize = New System.Drawing.Size(352, 382)
         Me.Controls.Add(Me.PNL_MAIN)
         Me.Controls.Add(Me.PNL_BOT)
