@@ -234,11 +234,12 @@ Friend Class dlgShowDupPass
     Private Sub GP_SetPosSyorityu()
 
         With PNL_SYORITYU
-            '前回と同じときは何もしない
-            If .Location = g_objSyorichuPosSV Then Exit Sub
             ' Integer division centres the panel over the grid. At the designer size (grid
             ' 688x261, panel 243x54) it lands at (222, 103).
-            .Location = New Point(DGV_ICHIRAN.Left + ((DGV_ICHIRAN.Width - .Width) \ 2), DGV_ICHIRAN.Top + ((DGV_ICHIRAN.Height - .Height) \ 2))
+            Dim l_pos As Point = New Point(DGV_ICHIRAN.Left + ((DGV_ICHIRAN.Width - .Width) \ 2), DGV_ICHIRAN.Top + ((DGV_ICHIRAN.Height - .Height) \ 2))
+            '前回と同じときは何もしない
+            If l_pos = g_objSyorichuPosSV Then Exit Sub
+            .Location = l_pos
             g_objSyorichuPosSV = .Location
             .Refresh()
         End With
