@@ -166,7 +166,12 @@ Friend Class dlgShowHistory
             ' show the message.
             If objDGV.SelectedCells.Count = 1 Then
                 '---- 単一のCellsが選択されている場合 -----
-                Clipboard.SetText(CStr(objDGV.SelectedCells.Item(0).Value))
+                Dim strText As String = Convert.ToString(objDGV.SelectedCells.Item(0).Value)
+                If strText <> "" Then
+                    Clipboard.SetText(strText)
+                Else
+                    Clipboard.Clear()
+                End If
             Else
                 '---- 複数のCellsが選択されている場合（エラー）---------
                 Call MessageBox2.DialogShow(Me, _
