@@ -738,14 +738,17 @@ Friend Class frmListForm
         Dim strLatestVersion As String = String.Empty
         Try
             'インスタンス作成
-            Dim objWC As New WebClient
-            'ファイルサーバーよりテキストファイルの取得
-            Dim objStm As Stream = objWC.OpenRead("https://www.tools-site.example/software/VerWinSimplePasswordManager.txt")
-            Dim objSR As New StreamReader(objStm, Encoding.GetEncoding("UTF-8"))
-            ' Only the first line of the remote text is used as the latest version.
-            strLatestVersion = objSR.ReadLine()
-            objSR.Close()
-            objStm.Close()
+            Using objWC As New WebClient
+                'ファイルサーバーよりテキストファイルの取得
+                Using objStm As Stream = objWC.OpenRead("https://www.tools-site.example/software/VerWinSimplePasswordManager.txt")
+                    Using objSR As New StreamReader(objStm, Encoding.GetEncoding("UTF-8"))
+                        ' Only the first line of the remote text is used as the latest version.
+                        strLatestVersion = objSR.ReadLine()
+                        objSR.Close()
+                        objStm.Close()
+                    End Using
+                End Using
+            End Using
         Catch ex As Exception
             'エラーメッセージの表示
             MessageBox2.DialogShow(Me, "最新バージョンの取得に失敗しました。" & vbCrLf & ex.Message, "シンプルなパスワード管理ツール２" _
@@ -1128,6 +1131,7 @@ Friend Class frmListForm
                     ' In show-deleted mode the row is re-read so it turns grey.
                     If MNU_CBO_MODE.SelectedIndex <> 1 Then
                         DGV_ICHIRAN.Rows.RemoveAt(intRow)
+                        intRow = -1
                     Else
                         FP_ListUpdate2(intRow, intTourokuNo)
                     End If
