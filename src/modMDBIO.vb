@@ -203,7 +203,7 @@ Module modMDBIO
             End If                                                                                          '### 20170706 CHG
 
             If blnOmitTimeStamp = False Then
-                strSQL &= "," & modMDBIO.FP_EditSQLDateTime(Now, g_cnsFormatTime)
+                strSQL &= If(blnOmitTourokuKbn, "", ",") & modMDBIO.FP_EditSQLDateTime(Now, g_cnsFormatTime)
                 ' Now is read twice, so the two stamps can differ by a second if the clock ticks
                 ' between the calls. FP_SetInsertHeader reads it once.
                 strSQL &= "," & modMDBIO.FP_EditSQLDateTime(Now, g_cnsFormatTime)
@@ -228,7 +228,7 @@ Module modMDBIO
             End If
 
             If blnOmitTimeStamp = False Then
-                strSQL &= "," & modMDBIO.FP_EditSQLDateTime(Now, g_cnsFormatTime)
+                strSQL &= If(blnOmitTourokuKbn, "", ",") & modMDBIO.FP_EditSQLDateTime(Now, g_cnsFormatTime)
                 strSQL &= "," & modMDBIO.FP_EditSQLDateTime(Now, g_cnsFormatTime)
             End If
 
