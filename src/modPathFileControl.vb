@@ -192,7 +192,7 @@ Friend Module modPathFileControl
         Dim wWindth As Integer
         wintWidth = objDGV.Columns(0).Width
         wintWidth -= 6
-        testFont = objDGV.Columns(0).DefaultCellStyle.Font
+        testFont = objDGV.Columns(0).InheritedStyle.Font
         ' The column width and font are measured on a throwaway TextBox, which is disposed
         ' afterwards.
         wTexBox = New TextBox With {.Font = testFont, .Width = wintWidth}
