@@ -105,7 +105,7 @@ Friend Module TestDb
                                          If frmMsg IsNot Nothing Then
                                              g_lstDialogText.Add(String.Join(vbLf, frmMsg.Controls.OfType(Of Label).Select(Function(l) l.Text)))
                                              If g_queAnswer.Count = 0 Then frmMsg.AcceptButton.PerformClick() Else FP_FindButton(frmMsg, g_queAnswer.Dequeue()).PerformClick()
-                                         ElseIf intStep < tblStep.Length AndAlso Not blnPosted Then
+                                         ElseIf intStep < tblStep.Length AndAlso Not blnPosted AndAlso FP_Ready() Then
                                              '手順の途中では、その手順が新しい画面を開いた後だけ次へ進む
                                              Dim intForms As Integer = Application.OpenForms.Cast(Of Form).Count(Function(f) f.Visible)
                                              If intForms <= intBusyForms Then Exit Sub
@@ -122,6 +122,14 @@ Friend Module TestDb
         g_queAnswer.Clear()
         If objError IsNot Nothing Then Throw New Exception(objError.Message, objError)
     End Sub
+
+    ''' <summary>最後に開いた画面がクリックを受け付けるか(Shown の処理を終え、前のクリックの後にアイドルを通った)。</summary>
+    Private Function FP_Ready() As Boolean
+        Dim frm As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible)
+        Dim fld As FieldInfo = frm?.GetType().GetField("g_objOmitDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim objODC As clsOmitDoubleClick2 = fld?.GetValue(frm)
+        Return objODC Is Nothing OrElse (objODC.Shown AndAlso Not objODC.OmitDoubleClick)
+    End Function
 
     ''' <summary>データフォルダの下に作ったフォルダ(バックアップ先・クラウド同期フォルダ用)。</summary>
     Friend Function FP_SubFolder(ByVal strName As String) As String
