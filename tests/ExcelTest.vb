@@ -17,7 +17,9 @@ Public Class ExcelTest
     Public Sub ExportedWorkbook_ImportsAgainWithTitleIdsAndPassword()
         FP_SetupNewDatabase()
         For intNo As Integer = 1 To 2
-            Assert.True(g_objClsOleDbIo.ExecuteSQL2OLE(FP_EntryInsertSQL(FP_NewItem(intNo, "pw#" & intNo.ToString))))
+            Dim objItem As g_typAccount2 = FP_NewItem(intNo, "pw#" & intNo.ToString)
+            objItem.EMail = "bob@example.online"
+            Assert.True(g_objClsOleDbIo.ExecuteSQL2OLE(FP_EntryInsertSQL(objItem)))
         Next
         Dim strBook As String = FP_ExportBook()
         Using tmr = FP_AnswerDialogs("OK"), dlg As New dlgImportExcel
@@ -30,6 +32,7 @@ Public Class ExcelTest
         Assert.Equal("bob", objRead.AccId(0).AccId)
         Assert.Equal(0, objRead.AccId(0).AccSyu)
         Assert.Equal("pw#2", objRead.Password(0))
+        Assert.Equal("bob@example.online", objRead.EMail)
         Assert.Equal("line1" & vbCrLf & "line2", objRead.Memo)
     End Sub
 

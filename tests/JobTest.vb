@@ -32,6 +32,8 @@ Public Class JobTest
         objLocal.LocalAccount = True
         GP_AddAccounts(FP_NewItem(1, "same"), FP_NewItem(2, "same"), objLocal)
         g_strBackUpPath = FP_SubFolder("backup")
+        Assert.True(g_objClsOleDbIo.ExecuteSQL1OLE("UPDATE [MST_JENRE2] SET [TOUROKU_KBN]=9 WHERE [JENRE_NO]=0;"))
+        Assert.True(FP_GetOption(""))
         g_blnUpdateMDB = False
         Dim strSightNaiyou As String = g_tblSightNaiyou(0)
         Dim blnResetJenre, blnResetList As Boolean
@@ -44,6 +46,8 @@ Public Class JobTest
                           Assert.Equal("3", dlg.DGV_DupPassword.Rows(0).Cells(2).Value)
                           dlg.TXT_EMAIL.Text = "new@example.com"
                           dlg.TXT_SIGHT_NAIYOU0.Text = "見出し①"
+                          '削除済みの分類の削除を外す
+                          dlg.DGV_JENRE.Rows.Cast(Of DataGridViewRow).Single(Function(r) Equals(r.Cells(1).Value, 0)).Cells(0).Value = False
                           dlg.BTN_OK.PerformClick()
                           Return True
                       End Function)
@@ -54,6 +58,7 @@ Public Class JobTest
         Assert.True(FP_GetOption(""))
         Assert.Equal("new@example.com", g_strMainMailAddr)
         Assert.Equal("見出し①", g_tblSightNaiyou(0))
+        Assert.False(g_tblJenre.Single(Function(j) j.ID = 0).Deleted)
         '新しいデータベースの既定値になるので戻す
         g_strMainMailAddr = "" : g_tblSightNaiyou(0) = strSightNaiyou
     End Sub
@@ -65,10 +70,13 @@ Public Class JobTest
         Dim intClearCopySec As Integer = g_intClearCopySec
         g_intClearCopySec = 1
         Dim lstClip As New List(Of String)
+        Dim blnMemoMultiline As Boolean
         Using dlg As New dlgCopyPassword
             dlg.prpTourokuNo = 1
             GP_ShowDialog(Sub() dlg.ShowDialog(),
                           Function()
+                              'マスクは1行の欄でだけ効く
+                              blnMemoMultiline = dlg.TXT_MEMO.Multiline
                               dlg.BTN_COPY_ID1.PerformClick()
                               lstClip.Add(Clipboard.GetText())
                               Return True
@@ -83,6 +91,7 @@ Public Class JobTest
         End Using
         g_intClearCopySec = intClearCopySec
         Assert.Equal({"bob", "pw#1"}, lstClip)
+        Assert.False(blnMemoMultiline)
     End Sub
 
     ''' <summary>登録画面をアカウント詳細からの変更と同じ形で開き、削除(取消)を選ぶ。</summary>
@@ -109,6 +118,31 @@ Public Class JobTest
             Assert.True(g_objClsOleDbIo.GetDataTableOLE(strSQL, dtb), g_objClsOleDbIo.prpFatalErrMSG)
             Assert.Equal(tblExpect, {CInt(dtb.Rows(0).Item(0)), CInt(dtb.Rows(0).Item(1))})
         Next
+    End Sub
+
+    <Fact>
+    Public Sub EditEntry_ChangingOnlyTheMemoKeepsTheNextChangeDate()
+        FP_SetupNewDatabase()
+        Dim objItem As g_typAccount2 = FP_NewItem(1, "pw")
+        objItem.PwInterval = 3
+        objItem.NextChange = FP_SumNextChgDate(Today, 3)
+        GP_AddAccounts(objItem)
+        Assert.True(FP_GetAccountValue(1, "", objItem))
+        Using dlg As New dlgEntryPassword
+            dlg.prpEntryMode = ENM_WinMode.UPDATE_MODE
+            dlg.prpTourokuNo = 1
+            dlg.prpItem = objItem
+            GP_ShowDialog(Sub() dlg.ShowDialog(),
+                          Function()
+                              dlg.TXT_MEMO.Text = "memo only"
+                              dlg.BTN_OK.PerformClick()
+                              Return True
+                          End Function)
+        End Using
+        Dim objRead As g_typAccount2 = Nothing
+        Assert.True(FP_GetAccountValue(1, "", objRead))
+        Assert.Equal("memo only", objRead.Memo)
+        Assert.Equal(FP_SumNextChgDate(Today, 3), objRead.NextChange)
     End Sub
 
     <Fact>
@@ -175,21 +209,21 @@ Public Class JobTest
                           Function()
                               dlg.CCN_FILENAME.FileName = strFile
                               dlg.OPT_CHARACTER2.Checked = True
-                              '必須(№・タイトル・ID①・パスワード)と分類だけを選び、分類を先頭へ
+                              '必須(№・タイトル・ID①・パスワード)と分類だけを選び、タイトルを3回上げて先頭へ
                               For Each row As DataGridViewRow In dlg.DGV_KOMOKU.Rows
                                   row.Cells(0).Value = row.Index <= 1 OrElse g_tblInfoTable2(row.Index).Indispensable
                               Next
-                              dlg.DGV_KOMOKU.CurrentCell = dlg.DGV_KOMOKU.Rows(1).Cells(1)
-                              dlg.BTN_UP.PerformClick()
+                              dlg.DGV_KOMOKU.CurrentCell = dlg.DGV_KOMOKU.Rows(3).Cells(1)
                               Return True
                           End Function,
+                          FP_Click(dlg.BTN_UP), FP_Click(dlg.BTN_UP), FP_Click(dlg.BTN_UP),
                           FP_Click(dlg.BTN_OK),
                           FP_CloseStep(dlg))
         End Using
         Dim strJenre As String = FP_GetJenreText(4, 9999)
-        Assert.Equal({"分類" & vbTab & "№" & vbTab & "タイトル" & vbTab & "ID①" & vbTab & "パスワード",
-                      strJenre & vbTab & "1" & vbTab & "Site1" & vbTab & "bob" & vbTab & "pw1",
-                      strJenre & vbTab & "2" & vbTab & "Site2" & vbTab & "bob" & vbTab & "pw2"}, IO.File.ReadAllLines(strFile))
+        Assert.Equal({"タイトル" & vbTab & "№" & vbTab & "分類" & vbTab & "ID①" & vbTab & "パスワード",
+                      "Site1" & vbTab & "1" & vbTab & strJenre & vbTab & "bob" & vbTab & "pw1",
+                      "Site2" & vbTab & "2" & vbTab & strJenre & vbTab & "bob" & vbTab & "pw2"}, IO.File.ReadAllLines(strFile))
     End Sub
 
     <Fact>

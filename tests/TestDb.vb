@@ -76,8 +76,8 @@ Friend Module TestDb
         Dim objError As Exception = Nothing
         g_lstDialogText.Clear()
         Using tmr As New Timer With {.Interval = 100}
+            '止まったら開いている画面を閉じる(閉じる時の確認にはタイマーが既定のボタンで答える)
             Dim objFail As Action(Of Exception) = Sub(ex)
-                                                      tmr.Stop()
                                                       If objError Is Nothing Then objError = ex
                                                       For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse().ToArray()
                                                           f.Close()
@@ -100,12 +100,12 @@ Friend Module TestDb
             AddHandler tmr.Tick, Sub()
                                      Try
                                          intTick += 1
-                                         If intTick > 400 Then Throw New TimeoutException("手順 " & intStep.ToString & " で止まりました。" & String.Join(vbLf, g_lstDialogText))
+                                         If intTick > 400 AndAlso objError Is Nothing Then Throw New TimeoutException("手順 " & intStep.ToString & " で止まりました。" & String.Join(vbLf, g_lstDialogText))
                                          Dim frmMsg As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.GetType() Is GetType(Form) AndAlso f.Visible)
                                          If frmMsg IsNot Nothing Then
                                              g_lstDialogText.Add(String.Join(vbLf, frmMsg.Controls.OfType(Of Label).Select(Function(l) l.Text)))
                                              If g_queAnswer.Count = 0 Then frmMsg.AcceptButton.PerformClick() Else FP_FindButton(frmMsg, g_queAnswer.Dequeue()).PerformClick()
-                                         ElseIf intStep < tblStep.Length AndAlso Not blnPosted AndAlso FP_Ready() Then
+                                         ElseIf objError Is Nothing AndAlso intStep < tblStep.Length AndAlso Not blnPosted AndAlso FP_Ready() Then
                                              '手順の途中では、その手順が新しい画面を開いた後だけ次へ進む
                                              Dim intForms As Integer = Application.OpenForms.Cast(Of Form).Count(Function(f) f.Visible)
                                              If intForms <= intBusyForms Then Exit Sub
@@ -157,10 +157,11 @@ Friend Module TestDb
         Return Application.OpenForms.OfType(Of T).LastOrDefault(Function(f) f.Visible)
     End Function
 
-    ''' <summary>登録画面と同じく ACCOUNT2/HISTORY2 と使い回し件数を登録する。</summary>
+    ''' <summary>登録画面と同じく ACCOUNT2/HISTORY2、メイン分類の IDX_JENRE2 と使い回し件数を登録する。</summary>
     Friend Sub GP_AddAccounts(ParamArray tblItem() As g_typAccount2)
         For Each objItem As g_typAccount2 In tblItem
             Dim tblSQL() As String = FP_EntryInsertSQL(objItem)
+            GP_AppendSQL(FP_EditInsSQLCommonJ("#" & Now.ToString("yyyy-MM-dd HH:mm:ss") & "#") & "," & objItem.EntryNo.ToString & "," & objItem.JenreNo.ToString & ",1);", tblSQL)
             Dim intP, intC As Integer
             Assert.True(FP_UpdateDupPassInfo(0, 1, "", FP_GetEncordedString(objItem.Password(0)), intP, intC, "", tblSQL))
             Assert.True(g_objClsOleDbIo.ExecuteSQL2OLE(tblSQL), g_objClsOleDbIo.prpFatalErrMSG)
