@@ -321,7 +321,7 @@ Friend Class dlgCopyPassword
             Return False
         End If
         ' TourokuKbn 9 marks a deleted record. The category query excludes the same value.
-        g_blnDeleted = (g_objItem.TourokuKbn = 9)
+        g_blnDeleted = (g_objItem.TourokuKbn = enmDbTourokuKbn.Deleted)
         LBL_SEQ_ID.Text = g_objItem.EntryNo.ToString
         LBL_TITLE.Text = g_objItem.Title
         LBL_SEQ2.Text = g_objItem.OrderNo.ToString

@@ -66,7 +66,7 @@ Partial Friend Class dlgOption
                 If g_tblJenreC(intIndex).Deleted Then
                     ' 9 marks a row ticked as deleted. When both the grid and the table carry 9,
                     ' the pair is skipped.
-                    .TourokuKbn = 9
+                    .TourokuKbn = enmDbTourokuKbn.Deleted
                 Else
                     .TourokuKbn = 0
                 End If
@@ -116,8 +116,8 @@ Partial Friend Class dlgOption
             If strMstKeyGrid = strMstKeyMst Then
                 '存在する場合
                 '変更されているか確認
-                If tblMasterGrid(intIndexSortGrid).TourokuKbn = 9 AndAlso _
-                   tblMasterMdb(intIndexMst).TourokuKbn = 9 Then
+                If tblMasterGrid(intIndexSortGrid).TourokuKbn = enmDbTourokuKbn.Deleted AndAlso _
+                   tblMasterMdb(intIndexMst).TourokuKbn = enmDbTourokuKbn.Deleted Then
                     '削除となっているフラグは何もしない
                 Else
                     ' The name and sequence columns (4 and 5) and the deleted tick decide whether an
@@ -125,8 +125,8 @@ Partial Friend Class dlgOption
                     ' values differ. The deleted tick is written through the registration flag.
                     If tblMasterGrid(intIndexSortGrid).tblFld(4) <> tblMasterMdb(intIndexMst).tblFld(4) OrElse
                        tblMasterGrid(intIndexSortGrid).tblFld(5) <> tblMasterMdb(intIndexMst).tblFld(5) OrElse
-                       (tblMasterGrid(intIndexSortGrid).TourokuKbn = 9) <> (tblMasterMdb(intIndexMst).TourokuKbn = 9) Then
-                        strSql = FP_SqlUpdateCommon("[MST_JENRE2]", If(tblMasterGrid(intIndexSortGrid).TourokuKbn = 9, 9, 2), False)
+                       (tblMasterGrid(intIndexSortGrid).TourokuKbn = enmDbTourokuKbn.Deleted) <> (tblMasterMdb(intIndexMst).TourokuKbn = enmDbTourokuKbn.Deleted) Then
+                        strSql = FP_SqlUpdateCommon("[MST_JENRE2]", If(tblMasterGrid(intIndexSortGrid).TourokuKbn = enmDbTourokuKbn.Deleted, enmDbTourokuKbn.Deleted, 2), False)
                         For fld_index As Integer = 4 To max_fld_index
                             If tblMasterGrid(intIndexSortGrid).tblFld(fld_index) <> tblMasterMdb(intIndexMst).tblFld(fld_index) Then
                                 strSql &= "," & g_tblFld_MST_JENRE2(fld_index) & "="
@@ -243,7 +243,7 @@ Partial Friend Class dlgOption
             With tblMasterGrid(intIndex)
                 .MainKey = g_tblIdSyuC(intIndex).ID
                 If g_tblIdSyuC(intIndex).Deleted Then
-                    .TourokuKbn = 9
+                    .TourokuKbn = enmDbTourokuKbn.Deleted
                 Else
                     .TourokuKbn = 0
                 End If
@@ -277,14 +277,14 @@ Partial Friend Class dlgOption
             If strMstKeyGrid = strMstKeyMst Then
                 '存在する場合
                 '変更されているか確認
-                If tblMasterGrid(intIndexSortGrid).TourokuKbn = 9 AndAlso _
-                   tblMasterMdb(intIndexMst).TourokuKbn = 9 Then
+                If tblMasterGrid(intIndexSortGrid).TourokuKbn = enmDbTourokuKbn.Deleted AndAlso _
+                   tblMasterMdb(intIndexMst).TourokuKbn = enmDbTourokuKbn.Deleted Then
                     '削除となっているフラグは何もしない
                 Else
                     If tblMasterGrid(intIndexSortGrid).tblFld(4) <> tblMasterMdb(intIndexMst).tblFld(4) OrElse
                        tblMasterGrid(intIndexSortGrid).tblFld(5) <> tblMasterMdb(intIndexMst).tblFld(5) OrElse
-                       (tblMasterGrid(intIndexSortGrid).TourokuKbn = 9) <> (tblMasterMdb(intIndexMst).TourokuKbn = 9) Then
-                        strSql = FP_SqlUpdateCommon("[MST_ID_SYU2]", If(tblMasterGrid(intIndexSortGrid).TourokuKbn = 9, 9, 2), False)
+                       (tblMasterGrid(intIndexSortGrid).TourokuKbn = enmDbTourokuKbn.Deleted) <> (tblMasterMdb(intIndexMst).TourokuKbn = enmDbTourokuKbn.Deleted) Then
+                        strSql = FP_SqlUpdateCommon("[MST_ID_SYU2]", If(tblMasterGrid(intIndexSortGrid).TourokuKbn = enmDbTourokuKbn.Deleted, enmDbTourokuKbn.Deleted, 2), False)
                         For fld_index As Integer = 4 To max_fld_index
                             If tblMasterGrid(intIndexSortGrid).tblFld(fld_index) <> tblMasterMdb(intIndexMst).tblFld(fld_index) Then
                                 strSql &= "," & g_tblFld_MST_ID_SYU2(fld_index) & "="
