@@ -152,8 +152,6 @@ Partial Friend Module modWinSimplePasswordManager
         Dim strSet As String = ""
         Dim blnHistory As Boolean = False
         For idx As Integer = 4 To g_tblFld_ACCOUNT2.GetUpperBound(0)
-            '次回変更日が未設定(間隔の変更なし)なら登録済みの値のまま
-            If idx = 22 AndAlso objNew.NextChange = Date.MinValue AndAlso objNew.PwInterval = objOld.PwInterval Then Continue For
             Dim strOldValue As String = FP_EditSQLValue(tblOld(idx), g_tblFldTyp_ACCOUNT2(idx))
             Dim strNewValue As String = FP_EditSQLValue(tblNew(idx), g_tblFldTyp_ACCOUNT2(idx))
             If strOldValue <> strNewValue Then

@@ -48,30 +48,6 @@ Public Class AccountTest
     End Sub
 
     <Fact>
-    Public Sub EditUpdAccountSQL_UnsetNextChangeKeepsTheStoredDate()
-        FP_SetupNewDatabase()
-        Dim objOld As g_typAccount2 = FP_NewItem(1, "pw")
-        objOld.PwInterval = 3
-        objOld.NextChange = FP_SumNextChgDate(Today, 3)
-        GP_AddAccounts(objOld)
-        '登録画面はパスワードも間隔も変わらなければ次回変更日を設定しない
-        Dim objNew As g_typAccount2 = Nothing
-        GP_CopyAccountValue(objOld, objNew)
-        objNew.NextChange = Date.MinValue
-        Dim tblSQL(-1) As String
-        GP_EditUpdAccountSQL(1, objOld, objNew, tblSQL)
-        Assert.Empty(tblSQL)
-
-        objNew.Memo = "memo only"
-        GP_EditUpdAccountSQL(1, objOld, objNew, tblSQL)
-        Assert.DoesNotContain("[NEXT_CHANGE]", Assert.Single(tblSQL))
-        Assert.True(g_objClsOleDbIo.ExecuteSQL2OLE(tblSQL), g_objClsOleDbIo.prpFatalErrMSG)
-        Dim objRead As g_typAccount2 = Nothing
-        Assert.True(FP_GetAccountValue(1, "", objRead))
-        Assert.Equal(FP_SumNextChgDate(Today, 3), objRead.NextChange)
-    End Sub
-
-    <Fact>
     Public Sub UpdateDupPassInfo_CountsSharedPasswordAndDropsOnDelete()
         FP_SetupNewDatabase()
         Dim strEnc As String = FP_GetEncordedString("same")
