@@ -744,8 +744,6 @@ Friend Class frmListForm
                     Using objSR As New StreamReader(objStm, Encoding.GetEncoding("UTF-8"))
                         ' Only the first line of the remote text is used as the latest version.
                         strLatestVersion = objSR.ReadLine()
-                        objSR.Close()
-                        objStm.Close()
                     End Using
                 End Using
             End Using
